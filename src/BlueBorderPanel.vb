@@ -1,0 +1,26 @@
+Public Class BlueBorderPanel
+    Inherits Panel
+
+    Public Sub New()
+        MyBase.New()
+        ' The 1-pixel padding keeps room for the border drawn in OnPaint; ResizeRedraw repaints it
+        ' on resize.
+        Me.Padding = New Padding(1)
+        Me.ResizeRedraw = True
+    End Sub
+
+    Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
+
+        MyBase.OnPaint(e)
+
+
+        Dim bounds As Rectangle = Nothing
+
+        ' Width - 1 and Height - 1 keep the right and bottom edges visible.
+        bounds = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
+
+
+        System.Windows.Forms.ControlPaint.DrawVisualStyleBorder(e.Graphics, bounds)
+    End Sub
+
+End Class
