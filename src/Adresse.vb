@@ -259,25 +259,25 @@ Public MustInherit Class Adresse
         ' Fields are assigned directly rather than through the setters, so no events fire and the
         ' stored Kuerzel and Briefanrede are kept instead of being rebuilt. Every attribute must
         ' be present: a missing one makes Item return Nothing, and reading Value then throws.
-        m_Nachname = Nd.Attributes.Item("Nachname").Value
-        m_Vorname = Nd.Attributes.Item("Vorname").Value
-        m_Ort = Nd.Attributes.Item("Ort").Value
-        m_Plz = Nd.Attributes.Item("Plz").Value
-        m_Strasse = Nd.Attributes.Item("Strasse").Value
-        m_Firma = Nd.Attributes.Item("Firma").Value
-        m_Firma1 = Nd.Attributes.Item("Firma1").Value
-        m_Stellung = Nd.Attributes.Item("Stellung").Value
+        m_Nachname = Nd.Attributes("Nachname").Value
+        m_Vorname = Nd.Attributes("Vorname").Value
+        m_Ort = Nd.Attributes("Ort").Value
+        m_Plz = Nd.Attributes("Plz").Value
+        m_Strasse = Nd.Attributes("Strasse").Value
+        m_Firma = Nd.Attributes("Firma").Value
+        m_Firma1 = Nd.Attributes("Firma1").Value
+        m_Stellung = Nd.Attributes("Stellung").Value
         ' Parsed with the current culture, matching ToString in Write_XML. A file written under
         ' another culture may fail to load or load a wrong date.
-        m_Geburtsdatum = CDate(Nd.Attributes.Item("Geburtsdatum").Value)
-        m_Firmavoran = CBool(Nd.Attributes.Item("Firmavoran").Value)
+        m_Geburtsdatum = CDate(Nd.Attributes("Geburtsdatum").Value)
+        m_Firmavoran = CBool(Nd.Attributes("Firmavoran").Value)
 
         ' Stored as the enum's integer value.
-        m_Geschlecht = CInt(Nd.Attributes.Item("Geschlecht").Value)
-        m_Titel = Nd.Attributes.Item("Titel").Value
+        m_Geschlecht = CInt(Nd.Attributes("Geschlecht").Value)
+        m_Titel = Nd.Attributes("Titel").Value
 
-        m_Briefanrede = Nd.Attributes.Item("Briefanrede").Value
-        m_Kuerzel = Nd.Attributes.Item("Kuerzel").Value
+        m_Briefanrede = Nd.Attributes("Briefanrede").Value
+        m_Kuerzel = Nd.Attributes("Kuerzel").Value
 
         ' Only the first FonFax child is read. Without one, m_FonFax stays Nothing.
         For Each Nd1 As XmlNode In Nd.ChildNodes

@@ -21,7 +21,7 @@ Public Class ArztLabelListViewItem
         ' Image index 0 is male, 1 female, 2 any other value, so the list's image list must hold
         ' icons in that order.
         Select Case Lbl.Geschlecht
-            Case Geschlechter.männlich
+            Case Geschlechter.maennlich
                 Me.ImageIndex = 0
             Case Geschlechter.weiblich
                 Me.ImageIndex = 1
@@ -33,7 +33,7 @@ Public Class ArztLabelListViewItem
     Private Sub m_Lbl_Changed() Handles m_Lbl.Changed
         Me.Text = m_Lbl.KurzText
         Select Case m_Lbl.Geschlecht
-            Case Geschlechter.männlich
+            Case Geschlechter.maennlich
                 Me.ImageIndex = 0
             Case Geschlechter.weiblich
                 Me.ImageIndex = 1

@@ -15,6 +15,9 @@ Public Class ColorString
             Return m_ParsedDate
         End Get
     End Property
+    Public Sub New(ByVal Text As String)
+        Me.New(Text, ColorLib.NormalColor)
+    End Sub
     Public Sub New(ByVal Text As String, ByVal Color As Color)
         Me.Text = Text
         Me.Color = Color

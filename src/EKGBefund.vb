@@ -115,9 +115,9 @@ Public Class EKGBefund
                     tmp = "Sagittaltyp"
                 Case EKGLageTypen.Steiltyp
                     tmp = "Steiltyp"
-                Case EKGLageTypen.Überdrehter_Linkstyp
+                Case EKGLageTypen.UeLinkstyp
                     tmp = "Überdrehter Linkstyp"
-                Case EKGLageTypen.Überdrehter_Rechtstyp
+                Case EKGLageTypen.UeRechtstyp
                     tmp = "Überdrehter Rechtstyp"
             End Select
             ' A rate of 0 leaves out the heart-rate clause and reports plain sinus rhythm.

@@ -24,10 +24,10 @@ Partial Public Class PatientNormalSelectorSource
         ' Items.
         Me.Items.Add(New DistanceItem(3))
 
-        ' A discharge date of exactly 1/1/1860 matches neither Aktive nor Entlassene and
+        ' A discharge date of exactly 1/1/1860 matches neither ABisZ nor Entlassene and
         ' appears only under Alle.
         Select Case m_Modus
-            Case PatientAnzeigeModi.Aktive
+            Case PatientAnzeigeModi.ABisZ
                 For Each p As PatientLabel In Me.m_Provider
                     If p.Entlassungsdatum < #1/1/1860# Then
                         Items.Add(New SortedPatientSelectorItem(p, Me))

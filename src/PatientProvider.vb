@@ -1,4 +1,5 @@
 Imports System.Xml
+Imports Visite.DataProvider
 
 Public Class PatientProvider
   Inherits List(Of PatientLabel)
@@ -55,7 +56,7 @@ Public Class PatientProvider
   Private Function CreatePatientXMLPart(ByVal Pfad As String) As PatientXMLPart
     If System.IO.File.Exists(Pfad) Then
       Dim Fahrtenbuch As XmlNode = GetXML(Pfad)
-      Return New PatientXMLPart(Fahrtenbuch, ArztProvider)
+      Return New PatientXMLPart(Fahrtenbuch, DataProvider.ArztProvider)
     Else
       Return New PatientXMLPart()
     End If

@@ -20,7 +20,7 @@ Public Class PatientStationsSelectorSource : Inherits PatientSelectorSource
         m_Provider = DataProvider.PatientProvider
 
         ' One bed item per bed count, numbered from 1.
-        For Each Zimmer In DataProvider.Visiten.AktuelleVisite.ZugeordneteZimmer
+        For Each Zimmer As Zimmer In DataProvider.Visiten.AktuelleVisite.ZugeordneteZimmer
             Dim ZimmerItem As New StationsZimmerItem(Me, Zimmer.ZimmerNummer)
             m_Zimmer.Add(ZimmerItem)
             For I = 1 To Zimmer.AnzahlBetten
@@ -35,7 +35,7 @@ Public Class PatientStationsSelectorSource : Inherits PatientSelectorSource
             ' This includes an unset date, which is DateTime.MinValue.
             If Patient.Entlassungsdatum < MinDate Then
                 HasPatients = False
-                For Each Zimmer In m_Zimmer
+                For Each Zimmer As StationsZimmerItem In m_Zimmer
                     ' The room text is lower-cased but Zimmernummer is not. A patient whose room
                     ' number has upper-case letters matches no room and goes to "Ohne Bett".
                     If Zimmer.Text.ToLower = Patient.Zimmernummer Then
@@ -79,7 +79,7 @@ Public Class PatientStationsSelectorSource : Inherits PatientSelectorSource
         If m_OhneBettZimmer IsNot Nothing Then m_Zimmer.Add(m_OhneBettZimmer)
 
         Dim Comparer As New PatientenBettIDComparer
-        For Each Zimmer In m_Zimmer
+        For Each Zimmer As StationsZimmerItem In m_Zimmer
             For Each Bett In Zimmer.Betten
                 Bett.Patienten.Sort(Comparer)
             Next
@@ -121,7 +121,7 @@ Public Class PatientStationsSelectorSource : Inherits PatientSelectorSource
         ' Layout is a spacer of 3 at the top, then for each room its header, its rows and a spacer
         ' of 6.
         Itms.Add(New DistanceItem(3))
-        For Each Zimmer In m_Zimmer
+        For Each Zimmer As StationsZimmerItem In m_Zimmer
             Zimmer.Items.Clear()
 
             For Each Bett In Zimmer.Betten
@@ -157,7 +157,7 @@ Public Class PatientStationsSelectorSource : Inherits PatientSelectorSource
     Public Overrides ReadOnly Property AllLabels() As PatientLabelGroupCollection
         Get
             Dim Col As New PatientLabelGroupCollection("")
-            For Each Zimmer In m_Zimmer
+            For Each Zimmer As StationsZimmerItem In m_Zimmer
                 Dim ZimmerLbl As New PatientLabelGroup(Zimmer.Text)
                 Col.Add(ZimmerLbl)
 

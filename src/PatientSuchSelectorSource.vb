@@ -48,19 +48,19 @@ Public Class PatientSuchSelectorSource
                             PreFilteredPatientlist.Add(Patientlabel)
                         End If
                     Next
-                Case SuchEinstellungsZeitbereiche.KuerzlichEntlassene
+                Case SuchEinstellungsZeitbereiche.VierzehnTage
                     ' Computed once, before the loop, so every patient is compared against the
                     ' same day.
                     Dim LowerBoundDate As Date = Date.Today.AddDays(-14)
                     For Each Patientlabel In m_Provider
-                        If Patientlabel.Entlassungsdatum >= NullDate AndAlso Patientlabel.Entlassungsdatum <= LowerBoundDate Then
+                        If Patientlabel.Entlassungsdatum >= NullDate AndAlso Patientlabel.Entlassungsdatum >= LowerBoundDate Then
                             PreFilteredPatientlist.Add(Patientlabel)
                         End If
                     Next
             End Select
 
             Select Case .BefundAuswahl
-                Case SuchEinstellungsBefundAuswahlen.FehlendUndLeerDeckungsgleich
+                Case SuchEinstellungsBefundAuswahlen.Befunde
                     For Each Patientlabel In PreFilteredPatientlist
                         Dim Patient As Patient = m_Provider.GetTempPatient(Patientlabel)
                         For Each Befund In Patient.XMLPart.Befunde
@@ -110,7 +110,7 @@ Public Class PatientSuchSelectorSource
                             m_Labels.Add(Patientlabel)
                         End If
                     Next
-                Case SuchEinstellungsBefundAuswahlen.Fehlend
+                Case SuchEinstellungsBefundAuswahlen.Leer
                     For Each Patientlabel In PreFilteredPatientlist
                         Dim Patient As Patient = m_Provider.GetTempPatient(Patientlabel)
                         Dim hasEmptyEntry As Boolean = False

@@ -188,8 +188,8 @@ Public Class PatientXMLPart
         ' Both date attributes are required; a missing one fails on .Value. The text is converted
         ' with the current culture, as ToString in WriteExtraAttributes writes it, so a file
         ' written under another date format may fail to load.
-        m_Aufnahmedatum = Nd.Attributes.Item("Aufnahmedatum").Value
-        m_Vorgeseheneentlassung = Nd.Attributes.Item("Vorgeseheneentlassung").Value
+        m_Aufnahmedatum = Nd.Attributes("Aufnahmedatum").Value
+        m_Vorgeseheneentlassung = Nd.Attributes("Vorgeseheneentlassung").Value
         ' Each list is taken from the first child of that name, so child order does not matter. If
         ' FreiTexte, Diagnosen, Befunde or Aufgaben is missing, that list stays Nothing.
         For Each n As Xml.XmlNode In Nd.ChildNodes
@@ -243,7 +243,7 @@ Public Class PatientXMLPart
                     If inr.Name = "Brief" Then
                         ' Paths are relative to DataProvider.BriefePath. Letters whose file no
                         ' longer exists are dropped here, so the next save leaves them out.
-                        Dim BriefPfad As String = inr.Attributes.Item("Pfad").Value
+                        Dim BriefPfad As String = inr.Attributes("Pfad").Value
                         If System.IO.File.Exists(DataProvider.BriefePath & "\" & BriefPfad) Then
                             m_Briefe.Add(BriefPfad)
                         End If
@@ -256,7 +256,7 @@ Public Class PatientXMLPart
             If n.Name = "Aerzte" Then
                 For Each inr As Xml.XmlNode In n.ChildNodes
                     If inr.Name = "Arzt" Then
-                        Dim ID As String = inr.Attributes.Item("ID").Value
+                        Dim ID As String = inr.Attributes("ID").Value
                         ' The first label with a matching ID is used; an ID with no label is
                         ' dropped without notice.
                         For Each l As ArztLabel In Labels

@@ -23,12 +23,12 @@ Public Class Visit
 
     End Sub
     Sub New(ByVal Nd As System.Xml.XmlNode, ByVal AlleZimmer As List(Of Zimmer))
-        m_Bezeichnung = Nd.Attributes.Item("Bezeichnung").Value
+        m_Bezeichnung = Nd.Attributes("Bezeichnung").Value
         For Each n As System.Xml.XmlNode In Nd.ChildNodes
             If n.Name = "Zimmer" Then
                 ' ZimmerID is a position in AlleZimmer, so the list must be in the order used when
                 ' writing; an invalid index throws.
-                m_ZugeordneteZimmer.Add(AlleZimmer(CInt(n.Attributes.Item("ZimmerID").Value)))
+                m_ZugeordneteZimmer.Add(AlleZimmer(CInt(n.Attributes("ZimmerID").Value)))
             End If
         Next
     End Sub

@@ -43,7 +43,7 @@ Public Class VisitenSammlung
                     If z.Name = "Zimmer" Then
                         ' Both attributes are required; AnzahlBetten must be integer text or CInt
                         ' throws.
-                        m_AlleZimmer.Add(New Zimmer(z.Attributes.Item("ZimmerNummer").Value, CInt(z.Attributes.Item("AnzahlBetten").Value)))
+                        m_AlleZimmer.Add(New Zimmer(z.Attributes("ZimmerNummer").Value, CInt(z.Attributes("AnzahlBetten").Value)))
                     End If
                 Next
                 Exit For
@@ -63,7 +63,7 @@ Public Class VisitenSammlung
             If n.Name = "AktuelleVisite" Then
                 ' Idx is a position in Visiten; without an AktuelleVisite element the current
                 ' round stays Nothing.
-                m_AktuelleVisite = m_Visiten(CInt(n.Attributes.Item("Idx").Value))
+                m_AktuelleVisite = m_Visiten(CInt(n.Attributes("Idx").Value))
                 Exit For
             End If
         Next

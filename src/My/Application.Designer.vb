@@ -1,0 +1,14 @@
+Option Strict On
+Option Explicit On
+
+Namespace My
+
+    Partial Friend Class MyApplication
+
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.Visite.frm_Main
+        End Sub
+
+    End Class
+
+End Namespace

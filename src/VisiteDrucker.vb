@@ -1,0 +1,5 @@
+' Shell: only what the build needs, empty bodies. Issue 5 (printing) replaces it.
+Public Class VisiteDrucker
+    Public Sub Seitenansicht_Zeigen()
+    End Sub
+End Class

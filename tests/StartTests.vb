@@ -1,0 +1,52 @@
+Imports System.IO
+
+' All tests share DataProvider's data beside the runner, so none runs in parallel with another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub StartShowsTemplatePatientInItsRoom()
+        Dim Main As New frm_Main()
+        Dim Labels As PatientLabelGroupCollection = Main.PatientSelectionControl1.AllLabels
+
+        Assert.Equal("Stationsübersicht", Labels.Title)
+        Assert.Equal("1", Labels(0).Title)
+        Assert.StartsWith("Muster, Max", Labels(0)(0).DisplayTitle)
+        Assert.Equal("Leeres Bett", Labels(0)(1).DisplayTitle)
+        Assert.Equal("2", Labels(1).Title)
+
+        ' The first start moves the template's dates by the days since 23.03.2007.
+        Dim Lbl As PatientLabel = DataProvider.PatientProvider(0)
+        Assert.Equal(Date.Today.AddDays(-3), DataProvider.PatientProvider.GetTempPatient(Lbl).Aufnahmedatum)
+    End Sub
+
+    <Fact>
+    Public Sub DataSurvivesSaveAndFreshLoad()
+        Dim Root As String = Application.StartupPath & "\Daten"
+        Dim Patients As PatientProvider = DataProvider.PatientProvider
+        Patients.SetActive(Patients(0))
+        Patients.ActiveEditPatient.Diagnosen(0).Text = "Diabetes mellitus"
+        DataProvider.ArztProvider.SetActive(DataProvider.ArztProvider(0))
+        DataProvider.ArztProvider.ActiveEditArzt.XMLPart.Ort = "Neustadt"
+        DataProvider.Tipps(0).Text = "Neuer Tipp"
+        DataProvider.SaveAll()
+
+        Dim Doctors As New ArztProvider(Root & "\Aerzte")
+        Doctors.SetActive(Doctors(0))
+        Assert.Equal("Neustadt", Doctors.ActiveEditArzt.XMLPart.Ort)
+
+        Dim Reloaded As New PatientProvider(Root & "\Patienten")
+        Dim Pat As Patient = Reloaded.GetTempPatient(Reloaded(0))
+        Assert.Equal("Diabetes mellitus", Pat.Diagnosen(0).Text)
+        Assert.Equal("Sono", Pat.Befunde(0).Kategorie)
+        Assert.Equal("Hausarzt Hans Neustadt", Pat.Aerzte(0).KurzText)
+
+        Dim BaseData As Xml.XmlNode = DataProvider.GetXML(DataProvider.DataPath & "\BaseData.xml")
+        Dim Visiten As New VisitenSammlung(BaseData.SelectSingleNode("Visiten"))
+        Assert.Equal(2, Visiten.AktuelleVisite.ZugeordneteZimmer.Count)
+        Dim Tipps As New TextEintragsListe(BaseData.SelectSingleNode("Tipps"))
+        Assert.Equal("Neuer Tipp", Tipps(0).Text)
+    End Sub
+
+End Class
