@@ -88,16 +88,12 @@ Public Class EKGEditorItem
     End Sub
 
     ''' <summary>
-    ''' A changed setting would replace a self-edited text, so the settings are locked until
-    ''' "eigener Text" is cleared.
+    ''' "eigener Text" shows whether the text was typed rather than generated.
     ''' </summary>
     Private Sub ShowSelfEdited()
         Me.m_Initializing = True
         Me.CheckBoxSelbstBearbeitet.Checked = Me.m_Source.SelfEdited
         Me.m_Initializing = False
-        Me.ComboBoxLagetyp.Enabled = Not Me.m_Source.SelfEdited
-        Me.NumericUpDownFrequenz.Enabled = Not Me.m_Source.SelfEdited
-        Me.CheckBoxArrhythmie.Enabled = Not Me.m_Source.SelfEdited
     End Sub
 
     Private Sub SetExpanded(ByVal Expanded As Boolean)

@@ -20,11 +20,9 @@ Public Class BefundTests
         Assert.Equal("Tachyarrhythmie bei Vorhofflimmmern, mittlere Frequenz 110/min.", Row.TextBoxDetails.Text)
         Assert.False(EKG.SelfEdited)
 
-        ' Typing locks the settings, so they can't overwrite the typed text.
         Row.TextBoxDetails.Text = "Vorhofflattern 2:1"
         Assert.Equal("Vorhofflattern 2:1", EKG.Text)
         Assert.True(Row.CheckBoxSelbstBearbeitet.Checked)
-        Assert.False(Row.ComboBoxLagetyp.Enabled)
     End Sub
 
     <Fact>
