@@ -1,5 +1,14 @@
-' Shell: only what the build needs. Issue 7 (patient export and import) replaces it.
+''' <summary>
+''' Asks for the password of an encrypted patient export; the caller reads TextBox1.Text.
+''' </summary>
 Public Class frm_PasswortAngabe
-    Inherits Form
-    Public TextBox1 As New TextBox
+    Public Sub New()
+
+        ' Dieser Aufruf ist für den Designer erforderlich.
+        InitializeComponent()
+
+        ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
+        Me.AcceptButton = OkAbortPanel1.ButtonOK
+        Me.CancelButton = OkAbortPanel1.ButtonAbbrechen
+    End Sub
 End Class
