@@ -292,6 +292,10 @@ Public Class PatientSelectionControl
         ReadUpDown()
     End Sub
 
+    Private Sub CommandPanel1_Edit() Handles CommandPanel1.Edit
+        DataProvider.PatientProvider.Stammdaten_Bearbeiten()
+    End Sub
+
     Private Sub CommandPanel1_MoveDown() Handles CommandPanel1.MoveDown
         Dim selection As PatientSelectorItem = PatientSelector1.SelectedItem
         If selection IsNot Nothing Then

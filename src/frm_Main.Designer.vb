@@ -38,6 +38,7 @@ Partial Class frm_Main
         Me.ToolStripButtonOptionen = New System.Windows.Forms.ToolStripDropDownButton()
         Me.VisiteÄndernToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BefundVorschlägeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripButtonDiagnoseVorschlaege = New System.Windows.Forms.ToolStripMenuItem()
         Me.BriefUnterschriftToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator()
         Me.PatientExportierenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -117,7 +118,7 @@ Partial Class frm_Main
         '
         'ToolStripButtonOptionen
         '
-        Me.ToolStripButtonOptionen.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VisiteÄndernToolStripMenuItem, Me.BefundVorschlägeToolStripMenuItem, Me.BriefUnterschriftToolStripMenuItem, Me.ToolStripMenuItem1, Me.PatientExportierenToolStripMenuItem, Me.PatientImportierenToolStripMenuItem, Me.ToolStripMenuItem2, Me.NeueBriefeExportierenToolStripMenuItem, Me.ToolStripMenuItem5, Me.BeendenToolStripMenuItem})
+        Me.ToolStripButtonOptionen.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VisiteÄndernToolStripMenuItem, Me.BefundVorschlägeToolStripMenuItem, Me.ToolStripButtonDiagnoseVorschlaege, Me.BriefUnterschriftToolStripMenuItem, Me.ToolStripMenuItem1, Me.PatientExportierenToolStripMenuItem, Me.PatientImportierenToolStripMenuItem, Me.ToolStripMenuItem2, Me.NeueBriefeExportierenToolStripMenuItem, Me.ToolStripMenuItem5, Me.BeendenToolStripMenuItem})
         Me.ToolStripButtonOptionen.Image = Global.Visite.My.Resources.Resources.applications_16
         Me.ToolStripButtonOptionen.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolStripButtonOptionen.Name = "ToolStripButtonOptionen"
@@ -136,6 +137,12 @@ Partial Class frm_Main
         Me.BefundVorschlägeToolStripMenuItem.Name = "BefundVorschlägeToolStripMenuItem"
         Me.BefundVorschlägeToolStripMenuItem.Size = New System.Drawing.Size(212, 22)
         Me.BefundVorschlägeToolStripMenuItem.Text = "Befund-Vorschläge..."
+        '
+        'ToolStripButtonDiagnoseVorschlaege
+        '
+        Me.ToolStripButtonDiagnoseVorschlaege.Name = "ToolStripButtonDiagnoseVorschlaege"
+        Me.ToolStripButtonDiagnoseVorschlaege.Size = New System.Drawing.Size(212, 22)
+        Me.ToolStripButtonDiagnoseVorschlaege.Text = "Diagnose-Vorschläge..."
         '
         'BriefUnterschriftToolStripMenuItem
         '
@@ -334,6 +341,7 @@ Partial Class frm_Main
     Friend WithEvents ToolStripButtonOptionen As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents VisiteÄndernToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BefundVorschlägeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButtonDiagnoseVorschlaege As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BriefUnterschriftToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents PatientExportierenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

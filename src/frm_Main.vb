@@ -57,7 +57,7 @@ Public Class frm_Main
         DataProvider.SaveAll()
     End Sub
 
-    Private Sub ToolStripButtonDiagnoseVorschlaege_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonDiagnoseVorschlaege_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonDiagnoseVorschlaege.Click
         DataProvider.DiagnoseStichworte.Edit()
     End Sub
 
