@@ -324,6 +324,7 @@ Public Class PatientProvider
     CloseWriter(writer)
 
     Add(Paket.Label)
+    m_Geaendert = True
     SetActive(Paket.Label)
 
     MessageBox.Show("Import abgeschlossen.", "Visite", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -27,6 +27,9 @@ Public Class PatientPaketTests
         Assert.NotEqual(Pat.Label.ID, Kopie.Label.ID)
         Assert.Equal("Export", Kopie.Nachname)
         Assert.Equal("Vorhofflimmern", Kopie.Diagnosen(0).Text)
+        Patients.SaveAll()
+        Dim Reloaded As New PatientProvider(Application.StartupPath & "\Daten\Patienten")
+        Assert.Contains(Reloaded, Function(L) L.ID = Kopie.Label.ID)
     End Sub
 
     <Fact>
