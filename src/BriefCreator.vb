@@ -279,8 +279,8 @@ Public Class BriefCreator
             Pat.Briefe.Add(docname)
             ' Word is neither quit nor the document closed; only the references are released, so
             ' the letter stays open in the visible Word window.
-            If Not WDoc Is Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(WDoc)
-            If Not Wapp Is Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(Wapp)
+            If Not WDoc Is Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(WDoc) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(WDoc)
+            If Not Wapp Is Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(Wapp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(Wapp)
             WDoc = Nothing
             Wapp = Nothing
             System.GC.Collect()
