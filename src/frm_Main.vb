@@ -110,6 +110,13 @@ Public Class frm_Main
         d.Seitenansicht_Zeigen()
     End Sub
 
+    Private Sub DruckerEinrichtenToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DruckerEinrichtenToolStripMenuItem1.Click
+        ' The dialog writes the choice into the shared settings that the previews print with.
+        Dim Dlg As New PrintDialog
+        Dlg.PrinterSettings = Drucker.Druckereinstellungen
+        Dlg.ShowDialog()
+    End Sub
+
     Private Sub NeuerKurzbriefToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NeuerKurzbriefToolStripMenuItem.Click
         ' Checks again for an active patient, since these handlers do not depend on the menu
         ' state.
