@@ -70,6 +70,8 @@ Public Class PatientPaketTests
         Dim Gesehen As New List(Of String)
         Dim Offen As New Queue(Of String)(Antworten)
         Dim Beantwortet As New List(Of Form)
+        ' Both file dialogs open on the desktop folder; Mono reports a missing one in a message box of its own.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Using T As New Timer With {.Interval = 100}
             AddHandler T.Tick,
                 Sub()
