@@ -65,8 +65,7 @@ Public Class Table
     Public Function Cell(ByVal Row As Integer, ByVal Column As Integer) As Cell
         Dim Marken As List(Of Integer) = Zellmarken()
         Dim Nr As Integer = (Row - 1) * m_Spalten + Column - 1
-        Dim Start As Integer = If(Nr = 0, Bereich.Start, Marken(Nr - 1) + 1)
-        Return New Cell(New Range(Bereich.Doc, Start, Marken(Nr)))
+        Return New Cell(New Range(Bereich.Doc, Zellanfang(Marken, Nr), Marken(Nr)))
     End Function
 
     ''' <summary>
@@ -75,6 +74,13 @@ Public Class Table
     Public Sub AutoFitBehavior(ByVal Behavior As WdAutoFitBehavior)
         m_Anpassen = (Behavior = WdAutoFitBehavior.wdAutoFitContent)
     End Sub
+
+    ''' <summary>
+    ''' Cell Nr (from 0, row by row) begins behind the mark of the cell before it.
+    ''' </summary>
+    Private Function Zellanfang(ByVal Marken As List(Of Integer), ByVal Nr As Integer) As Integer
+        Return If(Nr = 0, Bereich.Start, Marken(Nr - 1) + 1)
+    End Function
 
     Private Function Zellmarken() As List(Of Integer)
         Dim Marken As New List(Of Integer)
@@ -93,7 +99,7 @@ Public Class Table
         Dim Marken As List(Of Integer) = Zellmarken()
         Dim Breiten(m_Spalten - 1) As Integer
         For Nr As Integer = 0 To Marken.Count - 1
-            Dim Laenge As Integer = Marken(Nr) - If(Nr = 0, Bereich.Start, Marken(Nr - 1) + 1)
+            Dim Laenge As Integer = Marken(Nr) - Zellanfang(Marken, Nr)
             Breiten(Nr Mod m_Spalten) = If(m_Anpassen, Math.Max(Breiten(Nr Mod m_Spalten), Laenge * 140 + 216), 9000 \ m_Spalten)
         Next
         For Zeile As Integer = 0 To m_Zeilen - 1
@@ -107,8 +113,7 @@ Public Class Table
             Next
             For Spalte As Integer = 0 To m_Spalten - 1
                 Dim Nr As Integer = Zeile * m_Spalten + Spalte
-                Dim Start As Integer = If(Nr = 0, Bereich.Start, Marken(Nr - 1) + 1)
-                Rtf.Append("\pard\intbl").Append(Doc.Absatzformat(Marken(Nr))).Append(Doc.Laeufe(Start, Marken(Nr))).Append("\cell")
+                Rtf.Append("\pard\intbl").Append(Doc.Absatzformat(Marken(Nr))).Append(Doc.Laeufe(Zellanfang(Marken, Nr), Marken(Nr))).Append("\cell")
             Next
             Rtf.Append("\row").Append(vbCrLf)
         Next
