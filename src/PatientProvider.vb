@@ -131,6 +131,7 @@ Public Class PatientProvider
     If frm.ShowDialog() = DialogResult.OK Then
       m_ActiveEditPatient.ReadValues(Clone)
       m_ActiveEditPatient.RaiseChanged()
+      RaiseEvent ActivePatientAdded()
     End If
   End Sub
   Public Sub Stammdaten_Bearbeiten()
@@ -143,6 +144,7 @@ Public Class PatientProvider
     If frm.ShowDialog() = DialogResult.OK Then
       m_ActiveEditPatient.ReadValues(Clone)
       m_ActiveEditPatient.RaiseChanged()
+      RaiseEvent ActivePatientAdded()
     End If
   End Sub
   Public Sub DeleteActivePatient()
@@ -326,6 +328,7 @@ Public Class PatientProvider
     Add(Paket.Label)
     m_Geaendert = True
     SetActive(Paket.Label)
+    RaiseEvent ActivePatientAdded()
 
     MessageBox.Show("Import abgeschlossen.", "Visite", MessageBoxButtons.OK, MessageBoxIcon.Information)
   End Sub

@@ -72,7 +72,7 @@ Public Class PatientSelectionControl
 
     Private Sub SetModus(ByVal NewModus As PatientAnzeigeModi)
 
-        ' Clicking the button of the current mode does not rebuild the list.
+        ' The mode already shown is not rebuilt unless m_Modus was first reset to Start.
         If m_Modus = NewModus Then Return
 
         m_Modus = NewModus
@@ -142,6 +142,7 @@ Public Class PatientSelectionControl
         ' Special mode is entered only when the search settings dialog returns True. Otherwise
         ' mode and checks stay unchanged.
         If DataProvider.SuchEinstellungen.Edit Then
+            m_Modus = PatientAnzeigeModi.Start
             SetModus(PatientAnzeigeModi.Spezial)
         End If
         Return
