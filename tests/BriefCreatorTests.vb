@@ -88,7 +88,7 @@ Public Class BriefCreatorTests
     ''' <summary>
     ''' Hands the modal dialog to Antwort as soon as it waits for input.
     ''' </summary>
-    Private Shared Sub Beantworten(ByVal Antwort As Action(Of Form))
+    Friend Shared Sub Beantworten(ByVal Antwort As Action(Of Form))
         Dim Handler As EventHandler = Nothing
         Handler = Sub(sender As Object, e As EventArgs)
                       Dim Dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.Modal)

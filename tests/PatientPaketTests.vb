@@ -17,6 +17,7 @@ Public Class PatientPaketTests
         Assert.StartsWith("<?xml", New EinfachCrypter("geheim").DecryptData(File.ReadAllLines(Datei)(0)))
 
         Dim Anzahl As Integer = Patients.Count
+        Dim Liste As PatientSelectionControl = New frm_Main().PatientSelectionControl1
         Dim Frage As String = "Dieser Patient existiert schon einmal." & vbNewLine & "Als neuen Patienten einfügen?"
         Assert.Equal(Frage, Beantworte(AddressOf Patients.ImportPatient, Datei, "geheim", "Nein")(2))
         Assert.Equal(Anzahl, Patients.Count)
@@ -27,6 +28,7 @@ Public Class PatientPaketTests
         Assert.NotEqual(Pat.Label.ID, Kopie.Label.ID)
         Assert.Equal("Export", Kopie.Nachname)
         Assert.Equal("Vorhofflimmern", Kopie.Diagnosen(0).Text)
+        Assert.Contains(Kopie.Label, Liste.AllLabels.SelectMany(Function(G) G))
         Patients.SaveAll()
         Dim Reloaded As New PatientProvider(Application.StartupPath & "\Daten\Patienten")
         Assert.Contains(Reloaded, Function(L) L.ID = Kopie.Label.ID)
