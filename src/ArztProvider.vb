@@ -178,16 +178,17 @@ Public Class ArztProvider
         If Not Me.m_ActiveEditArzt Is Nothing Then
             Dim Arzt As Arzt = Me.m_ActiveEditArzt
             Dim Path As String = Me.m_BasePath & "\" & Arzt.Label.ID & ".xml"
-            ' Steps run in this order: remove the file, let lists drop the label via Remove,
-            ' unlink it from the current patient, then rewrite Aerzte.xml without it.
+            ' Steps run in this order: remove the file, drop the doctor as the active one (else a
+            ' list's selection handler saves him again through SetActive(Nothing)), let lists drop
+            ' the label via Remove, unlink it from the current patient, then rewrite Aerzte.xml.
             If System.IO.File.Exists(Path) Then System.IO.File.Delete(Path)
+            Me.m_ActiveEditArzt = Nothing
             Arzt.Label.RemoveFromLists()
             If Not DataProvider.PatientProvider.ActiveEditPatient Is Nothing Then
                 Dim Patient As Patient = DataProvider.PatientProvider.ActiveEditPatient
                 If Patient.XMLPart.Aerzte.Contains(Arzt.Label) Then Patient.XMLPart.Aerzte.Remove(Arzt.Label)
             End If
             Me.Remove(Arzt.Label)
-            Me.m_ActiveEditArzt = Nothing
             Me.m_Geaendert = True
             Me.Speichern()
             RaiseEvent ActiveArztGeaendert()
