@@ -92,8 +92,8 @@ Partial Class PatientEditor
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.GroupBoxBefunde, 2, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.GroupBoxAufgaben, 0, 1)
-        Me.TableLayoutPanel1.Controls.Add(Me.GroupBoxFreiText, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.GroupBoxAufgaben, 2, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.GroupBoxFreiText, 1, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.GroupBoxStammdaten, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.GroupBoxDiagnosen, 1, 0)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
@@ -193,7 +193,7 @@ Partial Class PatientEditor
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanel2.Controls.Add(Me.GroupBoxAusstehend, 0, 1)
-        Me.TableLayoutPanel2.Controls.Add(Me.GroupBoxEdit, 0, 0)
+        Me.TableLayoutPanel2.Controls.Add(Me.GroupBoxEdit, 1, 0)
         Me.TableLayoutPanel2.Controls.Add(Me.GroupBoxGHM, 0, 0)
         Me.TableLayoutPanel2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel2.Location = New System.Drawing.Point(0, 0)
