@@ -171,7 +171,7 @@ Public Class frm_Main
 
             ' Refuses the letters folder itself and any path beginning with it, so letters are
             ' never copied onto their own sources.
-            If Fol.SelectedPath.StartsWith(DataProvider.BriefePath) Then
+            If Fol.SelectedPath.Replace("\", "/").StartsWith(DataProvider.BriefePath.Replace("\", "/")) Then
                 MessageBox.Show("In dieses Verzeichnis können Briefe nicht exportiert werden.", "Visite", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return
             End If

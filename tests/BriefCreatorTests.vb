@@ -73,7 +73,7 @@ Public Class BriefCreatorTests
     ''' Writes a letter as frm_Main does; the discharge dialog gets today's date ("h"), one drug
     ''' and OK.
     ''' </summary>
-    Private Shared Sub Briefschreiben(ByVal Pat As Patient, ByVal IstKurzBrief As Boolean)
+    Friend Shared Sub Briefschreiben(ByVal Pat As Patient, ByVal IstKurzBrief As Boolean)
         Beantworten(Sub(Dialog As frm_EntlassungsMedikation)
                         Dialog.ValidatedDateTextBoxEntlassung.Text = "h"
                         Dialog.Medi(0).Medikament = "Ramipril"
