@@ -55,14 +55,9 @@ Public Class BriefCreatorTests
     <Fact>
     Public Sub PatientWithoutDiagnosesGetsMessageAndNoLetter()
         Dim Pat As Patient = NeuerPatient("Leer", "Lotte")
-        Dim Meldung As String = ""
-        Beantworten(Sub(Dialog As Form)
-                        ' Mono's message box keeps its text in this field.
-                        Meldung = Dialog.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog)
-                        Dialog.DialogResult = DialogResult.OK
-                    End Sub)
-
-        Dim Brief As New BriefCreator(Pat, False)
+        Dim Meldung As String = Beantworte(Sub()
+                                               Dim Brief As New BriefCreator(Pat, False)
+                                           End Sub, "OK").Single
 
         Assert.Equal("Keine Diagnosen angegeben.", Meldung)
         Assert.Empty(Pat.Briefe)
@@ -74,29 +69,17 @@ Public Class BriefCreatorTests
     ''' and OK.
     ''' </summary>
     Friend Shared Sub Briefschreiben(ByVal Pat As Patient, ByVal IstKurzBrief As Boolean)
-        Beantworten(Sub(Dialog As frm_EntlassungsMedikation)
-                        Dialog.ValidatedDateTextBoxEntlassung.Text = "h"
-                        Dialog.Medi(0).Medikament = "Ramipril"
-                        Dialog.Medi(0).Frueh = "1"
-                        Dialog.Medi(0).Abend = "1"
-                        Dialog.Medi(0).Hinweise = "nach dem Essen"
-                        Dialog.OkAbortPanel1.ButtonOK.PerformClick()
-                    End Sub)
-        Dim Brief As New BriefCreator(Pat, IstKurzBrief)
-    End Sub
-
-    ''' <summary>
-    ''' Hands the modal dialog to Antwort as soon as it waits for input.
-    ''' </summary>
-    Friend Shared Sub Beantworten(ByVal Antwort As Action(Of Form))
-        Dim Handler As EventHandler = Nothing
-        Handler = Sub(sender As Object, e As EventArgs)
-                      Dim Dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.Modal)
-                      If Dialog Is Nothing Then Return
-                      RemoveHandler Application.Idle, Handler
-                      Antwort(Dialog)
-                  End Sub
-        AddHandler Application.Idle, Handler
+        Beantworte(Sub()
+                       Dim Brief As New BriefCreator(Pat, IstKurzBrief)
+                   End Sub,
+                   Sub(Dialog As frm_EntlassungsMedikation)
+                       Dialog.ValidatedDateTextBoxEntlassung.Text = "h"
+                       Dialog.Medi(0).Medikament = "Ramipril"
+                       Dialog.Medi(0).Frueh = "1"
+                       Dialog.Medi(0).Abend = "1"
+                       Dialog.Medi(0).Hinweise = "nach dem Essen"
+                       Dialog.OkAbortPanel1.ButtonOK.PerformClick()
+                   End Sub)
     End Sub
 
     Private Shared Function Zelle(ByVal Text As String) As String

@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>
 ''' The jobs behind frm_Main's menu items for letters, rounds and suggestions, each clicked with its
-''' dialogs answered through PatientPaketTests.Beantworte.
+''' dialogs answered through Beantworte.
 ''' </summary>
 Public Class OptionenTests
 
@@ -16,13 +16,13 @@ Public Class OptionenTests
         Dim Ziel As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString)).FullName
         Dim Menue As ToolStripMenuItem = New frm_Main().NeueBriefeExportierenToolStripMenuItem
         Try
-            PatientPaketTests.Beantworte(AddressOf Menue.PerformClick, Ziel)
+            Beantworte(AddressOf Menue.PerformClick, Ziel)
             Assert.Equal("neu", File.ReadAllText(Path.Combine(Ziel, "Export Neu.doc")))
             Assert.False(File.Exists(Path.Combine(Ziel, "Export Alt.doc")))
 
             ' The folder as the dialog gives it when the user picks Daten/Briefe.
             Dim Briefe As String = Path.Combine(Application.StartupPath, "Daten", "Briefe")
-            Dim Meldung As String = PatientPaketTests.Beantworte(AddressOf Menue.PerformClick, Briefe, "OK")(1)
+            Dim Meldung As String = Beantworte(AddressOf Menue.PerformClick, Briefe, "OK")(1)
             Assert.Equal("In dieses Verzeichnis können Briefe nicht exportiert werden.", Meldung)
             Assert.Equal("neu", File.ReadAllText(Neu))
         Finally
@@ -43,11 +43,11 @@ Public Class OptionenTests
         Next
         Dim Gelistet As String() = Nothing
         Try
-            PatientPaketTests.Beantworte(AddressOf Main.BriefeBearbeitenToolStripMenuItem.PerformClick,
+            Beantworte(AddressOf Main.BriefeBearbeitenToolStripMenuItem.PerformClick,
                 Sub(Ansicht As frm_Briefe_Ansicht)
                     Gelistet = Ansicht.ListBoxBriefe.Items.Cast(Of Object).Select(Function(b) b.ToString).ToArray
                     Ansicht.ListBoxBriefe.SelectedIndex = 0
-                    PatientPaketTests.Beantworte(AddressOf Ansicht.CommandPanel1.ButtonDelete.PerformClick, "Ja")
+                    Beantworte(AddressOf Ansicht.CommandPanel1.ButtonDelete.PerformClick, "Ja")
                     Ansicht.OkAbortPanel1.ButtonOK.PerformClick()
                 End Sub)
 
@@ -65,7 +65,7 @@ Public Class OptionenTests
         Dim Vorher As VisitenSammlung = DataProvider.Visiten
         Dim Main As New frm_Main()
         Try
-            PatientPaketTests.Beantworte(AddressOf Main.VisiteÄndernToolStripMenuItem.PerformClick,
+            Beantworte(AddressOf Main.VisiteÄndernToolStripMenuItem.PerformClick,
                 Sub(Dlg As frm_VisiteBearbeiten)
                     Dlg.CommandPanelVisiten.ButtonNew.PerformClick()
                     Dlg.TextBoxVisitenBezeichnung.Text = "Nachtvisite"
@@ -101,7 +101,7 @@ Public Class OptionenTests
         Befund.Kategorie = "Echo"
         Befund.Text = "Vegetation"
         Try
-            PatientPaketTests.Beantworte(AddressOf Main.BefundVorschlägeToolStripMenuItem.PerformClick,
+            Beantworte(AddressOf Main.BefundVorschlägeToolStripMenuItem.PerformClick,
                 Sub(Dlg As frm_BefundStichwortEditor)
                     Dlg.CommandPanel1.ButtonNew.PerformClick()
                     Dlg.BefundStichwortEditor1.TextBoxKurzbezeichnung.Text = "Echo"
@@ -109,7 +109,7 @@ Public Class OptionenTests
                     Dlg.OkAbortPanel1.ButtonOK.PerformClick()
                 End Sub)
             ' Types into the blank last row, as the signature editor does.
-            PatientPaketTests.Beantworte(AddressOf Main.BriefUnterschriftToolStripMenuItem.PerformClick,
+            Beantworte(AddressOf Main.BriefUnterschriftToolStripMenuItem.PerformClick,
                 Sub(Dlg As frm_Unterschriften_Bearbeiten)
                     Dlg.Unterschriften(Dlg.Unterschriften.Count - 1).Name = "Dr. Neu"
                     Dlg.OkAbortPanel1.ButtonOK.PerformClick()
@@ -128,7 +128,7 @@ Public Class OptionenTests
             DataProvider.Unterschriften.RemoveAll(Function(U) U.Name = "Dr. Neu")
             DataProvider.BefundStichworte.RemoveAll(Function(S) S.KurzWort = "Echo")
             ' An OK in the editor rebuilds the lists derived from the keywords.
-            PatientPaketTests.Beantworte(AddressOf DataProvider.BefundStichworte.Edit, Sub(Dlg As frm_BefundStichwortEditor) Dlg.OkAbortPanel1.ButtonOK.PerformClick())
+            Beantworte(AddressOf DataProvider.BefundStichworte.Edit, Sub(Dlg As frm_BefundStichwortEditor) Dlg.OkAbortPanel1.ButtonOK.PerformClick())
         End Try
     End Sub
 
@@ -136,7 +136,7 @@ Public Class OptionenTests
     Public Sub NewDiagnosisKeywordIsSavedAndReadBack()
         Dim Main As New frm_Main()
         Try
-            PatientPaketTests.Beantworte(AddressOf Main.ToolStripButtonDiagnoseVorschlaege.PerformClick,
+            Beantworte(AddressOf Main.ToolStripButtonDiagnoseVorschlaege.PerformClick,
                 Sub(Dlg As frm_DiagnoseStichwortEditor)
                     Dim Zeile As EinfachTextEintrag = Dlg.Source(Dlg.Source.Count - 1)
                     Zeile.Text = "Sepsis"
@@ -149,7 +149,7 @@ Public Class OptionenTests
             Assert.Contains(Geladen, Function(S) S.Wort = "Sepsis")
         Finally
             DataProvider.DiagnoseStichworte.RemoveAll(Function(S) S.Wort = "Sepsis")
-            PatientPaketTests.Beantworte(AddressOf DataProvider.DiagnoseStichworte.Edit, Sub(Dlg As frm_DiagnoseStichwortEditor) Dlg.OkAbortPanel1.ButtonOK.PerformClick())
+            Beantworte(AddressOf DataProvider.DiagnoseStichworte.Edit, Sub(Dlg As frm_DiagnoseStichwortEditor) Dlg.OkAbortPanel1.ButtonOK.PerformClick())
             DataProvider.SaveAll()
         End Try
     End Sub

@@ -54,11 +54,11 @@ Public Class PatientSelectionTests
     <Fact>
     Public Sub AdmittedPatientMovesBetweenRoomsAndLeavesThemOnDischarge()
         m_Liste.PatientSelector1.ItemSource.SelectedItem = m_Liste.PatientSelector1.ItemSource.Items.OfType(Of StationsBettItem).Single(Function(B) B.Zimmer.Text = "1" AndAlso B.BettNr = 2)
-        BriefCreatorTests.Beantworten(Sub(Dialog As frm_Stammdaten_Bearbeiten)
-                                          Dialog.Stammdaten_Editor1.NachnameTextBox.Text = "Ernst"
-                                          Dialog.OkAbortPanel1.ButtonOK.PerformClick()
-                                      End Sub)
-        m_Liste.CommandPanel1.ButtonNew.PerformClick()
+        Beantworte(AddressOf m_Liste.CommandPanel1.ButtonNew.PerformClick,
+                   Sub(Dialog As frm_Stammdaten_Bearbeiten)
+                       Dialog.Stammdaten_Editor1.NachnameTextBox.Text = "Ernst"
+                       Dialog.OkAbortPanel1.ButtonOK.PerformClick()
+                   End Sub)
         Dim Ernst As PatientLabel = DataProvider.PatientProvider.ActiveEditPatient.Label
         m_Labels.Add(Ernst)
         Assert.Equal({"1 Ernst (0)", "2 Adler (0)", "2 Berg (0)"}, Zeige(Nothing))
@@ -69,25 +69,26 @@ Public Class PatientSelectionTests
         Assert.Equal("1/2", Ernst.Zimmernummer & "/" & Ernst.Bettnummer)
 
         ' The discharge dialog comes with today's date.
-        BriefCreatorTests.Beantworten(Sub(Dialog As frm_Stammdaten_Bearbeiten) Dialog.OkAbortPanel1.ButtonOK.PerformClick())
-        m_Liste.CommandPanel1.ButtonDelete.PerformClick()
+        Beantworte(AddressOf m_Liste.CommandPanel1.ButtonDelete.PerformClick, Sub(Dialog As frm_Stammdaten_Bearbeiten) Dialog.OkAbortPanel1.ButtonOK.PerformClick())
         Assert.Equal({"Cohn", "Dorn", "Ernst"}, Zeige(Nothing))
         Assert.Equal({"2 Adler (0)", "2 Berg (0)"}, Zeige(m_Liste.ToolStripButtonStation))
     End Sub
 
     <Fact>
     Public Sub SpecialSearchAppliesEachNewSetting()
-        BriefCreatorTests.Beantworten(Sub(Dialog As frm_SpezialSuche)
-                                          Dialog.RadioButtonZB_Vierzehn.Checked = True
-                                          Dialog.OkAbortPanel1.ButtonOK.PerformClick()
-                                      End Sub)
-        Assert.Equal({"Cohn"}, Zeige(m_Liste.ToolStripButtonSpezial))
+        Beantworte(AddressOf m_Liste.ToolStripButtonSpezial.PerformClick,
+                   Sub(Dialog As frm_SpezialSuche)
+                       Dialog.RadioButtonZB_Vierzehn.Checked = True
+                       Dialog.OkAbortPanel1.ButtonOK.PerformClick()
+                   End Sub)
+        Assert.Equal({"Cohn"}, Zeige(Nothing))
 
-        BriefCreatorTests.Beantworten(Sub(Dialog As frm_SpezialSuche)
-                                          Dialog.RadioButtonZB_Entlassen.Checked = True
-                                          Dialog.OkAbortPanel1.ButtonOK.PerformClick()
-                                      End Sub)
-        Assert.Equal({"Cohn", "Dorn"}, Zeige(m_Liste.ToolStripButtonSpezial))
+        Beantworte(AddressOf m_Liste.ToolStripButtonSpezial.PerformClick,
+                   Sub(Dialog As frm_SpezialSuche)
+                       Dialog.RadioButtonZB_Entlassen.Checked = True
+                       Dialog.OkAbortPanel1.ButtonOK.PerformClick()
+                   End Sub)
+        Assert.Equal({"Cohn", "Dorn"}, Zeige(Nothing))
     End Sub
 
     <Fact>
@@ -95,11 +96,11 @@ Public Class PatientSelectionTests
         ' A new surname moves the patient in the sorted list.
         Zeige(m_Liste.ToolStripButtonABisZ)
         m_Liste.PatientSelector1.ItemSource.SelectedItem = m_Liste.PatientSelector1.ItemSource.Items.OfType(Of SortedPatientSelectorItem).Single(Function(I) I.Label Is m_Labels(0))
-        BriefCreatorTests.Beantworten(Sub(Dialog As frm_Stammdaten_Bearbeiten)
-                                          Dialog.Stammdaten_Editor1.NachnameTextBox.Text = "Zorn"
-                                          Dialog.OkAbortPanel1.ButtonOK.PerformClick()
-                                      End Sub)
-        m_Liste.CommandPanel1.ButtonEdit.PerformClick()
+        Beantworte(AddressOf m_Liste.CommandPanel1.ButtonEdit.PerformClick,
+                   Sub(Dialog As frm_Stammdaten_Bearbeiten)
+                       Dialog.Stammdaten_Editor1.NachnameTextBox.Text = "Zorn"
+                       Dialog.OkAbortPanel1.ButtonOK.PerformClick()
+                   End Sub)
 
         Assert.Equal({"Berg (0)", "Zorn (0)"}, Zeige(Nothing))
     End Sub

@@ -27,13 +27,14 @@ Public Class StartTests
         Dim Patients As PatientProvider = DataProvider.PatientProvider
         Patients.SetActive(Patients(0))
         Patients.ActiveEditPatient.Diagnosen(0).Text = "Diabetes mellitus"
-        DataProvider.ArztProvider.SetActive(DataProvider.ArztProvider(0))
+        Dim Hausarzt As ArztLabel = Patients.ActiveEditPatient.Aerzte(0)
+        DataProvider.ArztProvider.SetActive(Hausarzt)
         DataProvider.ArztProvider.ActiveEditArzt.XMLPart.Ort = "Neustadt"
         DataProvider.Tipps(0).Text = "Neuer Tipp"
         DataProvider.SaveAll()
 
         Dim Doctors As New ArztProvider(Root & "\Aerzte")
-        Doctors.SetActive(Doctors(0))
+        Doctors.SetActive(Doctors.Find(Function(A) A.ID = Hausarzt.ID))
         Assert.Equal("Neustadt", Doctors.ActiveEditArzt.XMLPart.Ort)
 
         Dim Reloaded As New PatientProvider(Root & "\Patienten")
