@@ -133,7 +133,8 @@ Public Class AnredeListe
 
     ''' <summary>
     ''' Replaces all entries with the defaults. Order matters for matching: Chefarzt and Oberarzt
-    ''' come before Arzt, whose synonym "arzt" would otherwise claim them.
+    ''' come before Arzt, whose synonym "arzt" would otherwise claim them, and Privatdozent comes
+    ''' before Dozent, whose "Doz." and "Dozent" occur in "Priv.-Doz." and "Privat-Dozent".
     ''' </summary>
     Public Sub Standard_Anreden_Herstellen()
 
@@ -150,13 +151,13 @@ Public Class AnredeListe
         Anrede.Synonyme.Add("OA") : Anrede.Synonyme.Add("OÄ") : Anrede.Synonyme.Add("OA.") : Anrede.Synonyme.Add("OÄ.")
         Anrede.Synonyme.Add("Oberarzt") : Anrede.Synonyme.Add("Oberärztin")
         Add(Anrede)
-        Anrede = New Anrede("Dozent", "Sehr geehrter Herr Dozent", "Sehr geehrte Frau Dozent", True)
-        Anrede.Synonyme.Add("Doz.") : Anrede.Synonyme.Add("Dozent") : Anrede.Synonyme.Add("Dozentin")
-        Add(Anrede)
         Anrede = New Anrede("Privatdozent", "Sehr geehrter Herr Privatdozent", "Sehr geehrte Frau Privatdozent", True)
         Anrede.Synonyme.Add("PD") : Anrede.Synonyme.Add("Privatdozentin") : Anrede.Synonyme.Add("P.D.")
         Anrede.Synonyme.Add("Privat-Dozent") : Anrede.Synonyme.Add("Priv.Doz.") : Anrede.Synonyme.Add("Priv.-Doz.")
         Anrede.Synonyme.Add("Priv-Doz.") : Anrede.Synonyme.Add("Priv-Doz") : Anrede.Synonyme.Add("Privatdozent")
+        Add(Anrede)
+        Anrede = New Anrede("Dozent", "Sehr geehrter Herr Dozent", "Sehr geehrte Frau Dozent", True)
+        Anrede.Synonyme.Add("Doz.") : Anrede.Synonyme.Add("Dozent") : Anrede.Synonyme.Add("Dozentin")
         Add(Anrede)
         Anrede = New Anrede("Medizinalrat", "Sehr geehrter Herr Medizinalrat", "Sehr geehrte Frau Medizinalrat", True)
         Anrede.Synonyme.Add("MR") : Anrede.Synonyme.Add("Medizinalrat")

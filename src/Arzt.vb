@@ -64,7 +64,8 @@ Public Class Arzt
 
     ''' <summary>
     ''' A blank or whitespace-only value is ignored, so this property never empties the label. A
-    ''' Nothing value throws on Trim.
+    ''' Nothing value throws on Trim. The value goes into the record's Kuerzel, whose change
+    ''' handler below copies it to the label, so it is saved with the record.
     ''' </summary>
     Public Property LabelText() As String
         Get
@@ -74,7 +75,7 @@ Public Class Arzt
         Set(ByVal Value As String)
             If Value.Trim <> "" Then
                 If Value.Trim <> Me.m_Label.KurzText Then
-                    Me.m_Label.KurzText = Value.Trim
+                    Me.m_XMLPart.Kuerzel = Value.Trim
                 End If
             End If
         End Set

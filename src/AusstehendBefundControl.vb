@@ -18,6 +18,8 @@ Public Class AusstehendBefundControl
         ' not picked up here.
         If Not m_Pat Is Pat Then
             m_Pat = Pat
+            ' The old nodes hold the previous patient's findings, so the tree is always rebuilt.
+            m_TempText = ""
             If m_Pat Is Nothing Then
                 m_Befunde = Nothing
                 m_Stichworte = Nothing
@@ -86,8 +88,8 @@ Public Class AusstehendBefundControl
 
         End If
 
-        ' The joined node texts serve as a change signature; the tree is rebuilt only when they
-        ' differ, keeping selection and expansion otherwise.
+        ' The joined node texts serve as a change signature for the same patient; the tree is
+        ' rebuilt only when they differ, keeping selection and expansion otherwise.
         temptext = ""
         For Each n As TreeNode In tree_add
             temptext = temptext & n.Text

@@ -79,6 +79,8 @@ Public Class BefundEditorItem
         ' 51.4 plus 3 rounds to 54, giving control 54, details 55 and button 57. Anything below 38
         ' stays at 38.
         Dim TextSize As Single = Grafik.MeasureString(Me.TextBoxDetails.Text, TextBoxDetails.Font, New SizeF(wid, 20000), MessFormat).Height
+        Grafik.Dispose()
+        MessFormat.Dispose()
         TextSize = Math.Round(TextSize + 3)
 
         Dim VerwendeteGroesse As Integer = Math.Max(38, CInt(TextSize))

@@ -96,6 +96,7 @@ Public Class BefundStichwortListe
             ReCreateCommonLists()
             RaiseEvent Changed()
         End If
+        Ed.Dispose()
     End Sub
 
     Public Sub Edit(ByVal NewWord As String)

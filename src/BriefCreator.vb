@@ -35,7 +35,10 @@ Public Class BriefCreator
 
             Dim frm As New frm_EntlassungsMedikation(Pat)
             ' On cancel nothing is changed on the patient and Word is not started.
-            If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+            If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then
+                frm.Dispose()
+                Exit Sub
+            End If
 
             Dim pardat As New ParsedDate(frm.ValidatedDateTextBoxAufnahme.Text)
             Pat.Aufnahmedatum = pardat.Datum
@@ -51,6 +54,7 @@ Public Class BriefCreator
                 Dim tempVrdn As MedikamentVerordnung = New MedikamentVerordnung(Pat.Medikamente, vrdn)
                 Pat.Medikamente.Add(tempVrdn)
             Next
+            frm.Dispose()
 
 
             Dim Wapp As Word.Application = New Word.Application

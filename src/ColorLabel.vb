@@ -62,6 +62,7 @@ Public Class ColorLabel
                     gr.DrawString(Text, Me.Font, sb, 2, 2)
                 End Using
             End If
+            gr.Dispose()
         End If
 
         pe.Graphics.DrawImage(m_BMP, r1)

@@ -17,6 +17,7 @@ Public Class ColorStringPainter
             ReCreateGroup()
             GetGroupHeight()
 
+            If m_BMP IsNot Nothing Then m_BMP.Dispose()
             m_BMP = Nothing
             Invalidate()
         End Set
@@ -50,6 +51,7 @@ Public Class ColorStringPainter
             ' Text width leaves out the 1-pixel border on each side and the scroll bar. For
             ' example, Width 200 with a 17-pixel bar gives 181.
             m_GroupHeight = m_Group.GetHeight(g, Width - 2 - m_VBar.Width)
+            g.Dispose()
         End If
 
         ReCalculateScrollBar()
@@ -109,6 +111,7 @@ Public Class ColorStringPainter
 
             ' The border is drawn last so content never covers it.
             ControlPaint.DrawVisualStyleBorder(gr, New Rectangle(0, 0, Width - 1, Height - 1))
+            gr.Dispose()
 
         End If
 
@@ -116,6 +119,7 @@ Public Class ColorStringPainter
     End Sub
 
     Private Sub FreiTextPainter_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Invalidate()
     End Sub
@@ -123,6 +127,7 @@ Public Class ColorStringPainter
     Private Sub FreiTextPainter_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         GetGroupHeight()
 
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Invalidate()
     End Sub
@@ -134,12 +139,14 @@ Public Class ColorStringPainter
         ReCreateGroup()
         GetGroupHeight()
 
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Invalidate()
     End Sub
     Private m_ScrollAllowed As Boolean = True
     Private Sub m_VBar_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles m_VBar.Scroll
         If m_ScrollAllowed = False Then Exit Sub
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Invalidate()
     End Sub

@@ -251,6 +251,14 @@ Public Class DataProvider
             Next
 
 
+            ' A section missing from the file gets what a missing file gives, so SaveAll can write it.
+            If m_Anreden Is Nothing Then m_Anreden = New AnredeListe
+            If m_Titel Is Nothing Then m_Titel = New TitelListe
+            If m_Visiten Is Nothing Then m_Visiten = New VisitenSammlung
+            If m_BefundStichworte Is Nothing Then m_BefundStichworte = New BefundStichwortListe
+            If m_Aufgaben Is Nothing Then m_Aufgaben = New TextEintragsListe
+            If m_Tipps Is Nothing Then m_Tipps = New TextEintragsListe
+            If m_SuchEinstellungen Is Nothing Then m_SuchEinstellungen = New SuchEinstellungen
             If m_Unterschriften Is Nothing Then _
                 m_Unterschriften = New UnterschriftsListe
 

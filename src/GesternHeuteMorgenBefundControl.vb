@@ -16,6 +16,8 @@ Public Class GesternHeuteMorgenBefundControl
     ''' </summary>
     Public Sub SetSource(ByVal UStichworte As BefundStichwortListe, ByVal Pat As Patient)
         m_UStichworte = UStichworte
+        ' The old nodes may hold another patient's findings, so the tree is always rebuilt.
+        m_TempText = ""
         If Pat Is Nothing Then
             m_source = Nothing
             m_Pat = Nothing
@@ -36,7 +38,8 @@ Public Class GesternHeuteMorgenBefundControl
         Dim TreeNodes As New List(Of TreeNode)
 
         If Not m_Pat Is Nothing Then
-            ' Keys are trimmed and lowercased so a category matches regardless of case.
+            ' Keys and categories are trimmed and lowercased so a category matches regardless of
+            ' case and surrounding blanks.
             Dim inds As New List(Of String)
             For Each ust As BefundStichwort In m_UStichworte
                 If ust.GHMAnzeige Then
@@ -55,7 +58,7 @@ Public Class GesternHeuteMorgenBefundControl
             Next
             Dim Node As New TreeNode("Gestern")
             For Each r As PatientBefund In PATBefund
-                If inds.Contains(r.Befund.Kategorie.ToLower) Then
+                If inds.Contains(r.Befund.Kategorie.Trim.ToLower) Then
                     Node.Nodes.Add(New PatientBefundTreeNode(r, False))
                 End If
             Next
@@ -70,7 +73,7 @@ Public Class GesternHeuteMorgenBefundControl
             Next
             Node = New TreeNode("Heute")
             For Each r As PatientBefund In PATBefund
-                If inds.Contains(r.Befund.Kategorie.ToLower) Then
+                If inds.Contains(r.Befund.Kategorie.Trim.ToLower) Then
                     Node.Nodes.Add(New PatientBefundTreeNode(r, False))
                 End If
             Next
@@ -86,15 +89,15 @@ Public Class GesternHeuteMorgenBefundControl
             Next
             Node = New TreeNode("Morgen")
             For Each r As PatientBefund In PATBefund
-                If inds.Contains(r.Befund.Kategorie.ToLower) Then
+                If inds.Contains(r.Befund.Kategorie.Trim.ToLower) Then
                     Node.Nodes.Add(New PatientBefundTreeNode(r, False))
                 End If
             Next
             TreeNodes.Add(Node)
         End If
 
-        ' Signature of all group and finding texts; the tree is only cleared and refilled when it
-        ' differs, so repeated Changed events keep the current selection.
+        ' Signature of all group and finding texts; on a Changed event the tree is only cleared
+        ' and refilled when it differs, so repeated Changed events keep the current selection.
         Dim temptext As String = ""
         For Each t As TreeNode In TreeNodes
             temptext &= t.Text

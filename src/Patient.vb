@@ -107,9 +107,10 @@ Public Class Patient
             If m_XMLPart.Vorname <> "" Then S = S & ", " & m_XMLPart.Vorname
             Dim Alter As Integer
             If m_XMLPart.Geburtsdatum > Sel_Date Then
-                ' Year difference only: someone born in 1980 shows 41J. on every day of 2021,
-                ' before or after the birthday.
+                ' Full years: someone born in June 1980 shows 40J. in May 2021 and 41J. from
+                ' the birthday on.
                 Alter = DateDiff(DateInterval.Year, m_XMLPart.Geburtsdatum, Date.Now)
+                If m_XMLPart.Geburtsdatum.AddYears(Alter) > Date.Now Then Alter -= 1
                 S = S & " " & Alter.ToString & "J."
             End If
             ' The discharge date lives on the label, not in the XML part. An unset discharge date

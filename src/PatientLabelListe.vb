@@ -711,10 +711,10 @@ Public Class StationsZimmerItem
             Return Me
         Else
             For Each item As PatientSelectorItem In Me.m_Items
-                ' Both bounds are exclusive. A point exactly on an item's top or bottom edge,
-                ' such as RelativTop 0 for the item at Top 0, or below the last item, returns
+                ' An item's top edge belongs to it and its bottom edge to the next item, so
+                ' RelativTop 0 gives the item at Top 0. A point below the last item returns
                 ' Nothing.
-                If item.Top < RelativTop AndAlso item.Top + item.Height > RelativTop Then
+                If item.Top <= RelativTop AndAlso item.Top + item.Height > RelativTop Then
                     'Mouse war über item
                     Return item
                 End If

@@ -316,7 +316,9 @@ Public Class PatientProvider
     End If
   End Sub
   Private Sub AddAndSetActive(ByVal Paket As PatientPaket, ByVal CreateNewID As Boolean)
-    If CreateNewID Then
+    ' An ID that is no plain file name would put the file outside the patient folder, so it gets
+    ' a new one, as a patient that exists already does.
+    If CreateNewID OrElse Paket.Label.ID.IndexOfAny(System.IO.Path.GetInvalidFileNameChars) > -1 OrElse Paket.Label.ID.Contains("\") Then
       Paket.Label.ID = System.Guid.NewGuid.ToString
     End If
 

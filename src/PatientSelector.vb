@@ -1,8 +1,8 @@
 Public Class PatientSelector
 
     ''' <summary>
-    ''' Cache of the drawn list. It is set to Nothing wherever content, size or scroll position
-    ''' changes. The hover overlay is drawn over it on each paint, so a hover change alone keeps it.
+    ''' Cache of the drawn list. It is disposed and set to Nothing wherever content, size or scroll
+    ''' position changes. The hover overlay is drawn over it on each paint, so a hover change alone keeps it.
     ''' </summary>
     Private m_BMP As Bitmap
 
@@ -48,6 +48,7 @@ Public Class PatientSelector
             End If
             ReCalculate_ScrollBar()
             EnsureVisible(m_SelectedItem)
+            If m_BMP IsNot Nothing Then m_BMP.Dispose()
             m_BMP = Nothing
             Invalidate()
         End Set
@@ -114,6 +115,7 @@ Public Class PatientSelector
                     m_ItemSource.SelectedItem.DrawSelected(BMP_G, W, m_VBar.Value, Font)
                 End If
             End If
+            BMP_G.Dispose()
         End If
 
         e.Graphics.DrawImage(m_BMP, 0, 0)
@@ -176,6 +178,7 @@ Public Class PatientSelector
         ReCalculate_ScrollBar()
         EnsureVisible(m_ItemSource.SelectedItem)
         ' The bitmap has the old control size, so it must be rebuilt.
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Invalidate()
     End Sub
@@ -184,16 +187,17 @@ Public Class PatientSelector
         RaiseEvent Selection_Changed()
 
         ' Saved because ReCalculate_ScrollBar resets Value to 0. It is then clamped to the new
-        ' scroll range.
+        ' scroll range, or stays 0 when the content fits and the bar is hidden.
         Dim VBarValue As Integer = m_VBar.Value
         ReCalculate_ScrollBar()
 
         m_InternScroll = True
-        m_VBar.Value = Math.Min(VBarValue, m_VBar.Maximum - m_VBar.LargeChange)
+        If m_VBar.Visible Then m_VBar.Value = Math.Min(VBarValue, m_VBar.Maximum - m_VBar.LargeChange + 1)
         EnsureVisible(m_ItemSource.SelectedItem)
 
         m_InternScroll = False
 
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Invalidate()
     End Sub
@@ -212,7 +216,7 @@ Public Class PatientSelector
 
         Dim VBarValueMax As Integer = m_VBar.Value + Me.Height - 2
         If Top + Height > VBarValueMax Then
-            Dim NewVBarValue As Integer = Math.Min(Top + Height, m_VBar.Maximum - Me.Height - 2)
+            Dim NewVBarValue As Integer = Math.Min(Top + Height, m_VBar.Maximum - m_VBar.LargeChange + 1)
             m_VBar.Value = NewVBarValue
         End If
 
@@ -226,6 +230,7 @@ Public Class PatientSelector
     Private Sub m_ItemSource_SelectedItem_Changed() Handles m_ItemSource.SelectedItem_Changed
         ' Raises Selection_Changed only when the item actually changed.
         Me.SelectedItem = m_ItemSource.SelectedItem
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Invalidate()
     End Sub
@@ -234,6 +239,7 @@ Public Class PatientSelector
         If m_InternScroll Then Exit Sub
 
         ' Only user scrolling drops the cache here.
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Invalidate()
     End Sub

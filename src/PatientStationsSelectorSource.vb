@@ -36,9 +36,8 @@ Public Class PatientStationsSelectorSource : Inherits PatientSelectorSource
             If Patient.Entlassungsdatum < MinDate Then
                 HasPatients = False
                 For Each Zimmer As StationsZimmerItem In m_Zimmer
-                    ' The room text is lower-cased but Zimmernummer is not. A patient whose room
-                    ' number has upper-case letters matches no room and goes to "Ohne Bett".
-                    If Zimmer.Text.ToLower = Patient.Zimmernummer Then
+                    ' Room text and Zimmernummer are compared regardless of case.
+                    If Zimmer.Text.ToLower = Patient.Zimmernummer.ToLower Then
                         Dim HasFoundPatient As Boolean = False
                         For Each Bett In Zimmer.Betten
                             If Bett.BettNr = Patient.Bettnummer Then

@@ -50,9 +50,10 @@ Public Class StammdatenControl
                     G.DrawString("Alter", Fnt, BrushDescription, 4.0F, 48.0F)
                     Dim NullDate As New Date(1860, 1, 1)
                     If m_Source.Geburtsdatum > NullDate Then
-                        ' DateDiff by year counts calendar-year boundaries crossed. Someone born
-                        ' in December is counted one year older from the first of January.
+                        ' DateDiff by year counts calendar-year boundaries crossed, so a year is
+                        ' taken off while this year's birthday is still to come.
                         Dim Alter As Integer = DateDiff(DateInterval.Year, m_Source.Geburtsdatum, Date.Today)
+                        If m_Source.Geburtsdatum.AddYears(Alter) > Date.Today Then Alter -= 1
                         G.DrawString(m_Source.Geburtsdatum.ToShortDateString, Fnt, BrushText, 78.0F, 34.0F)
                         G.DrawString(Alter.ToString & " Jahre", Fnt, BrushText, 78.0F, 48.0F)
                     End If

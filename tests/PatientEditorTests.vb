@@ -91,21 +91,30 @@ Public Class PatientEditorTests
 
     <Fact>
     Public Sub OverviewsListFindingsByDayAndThoseStillWithoutText()
-        Dim Pat As Patient = NeuerPatient()
-        For Each B In {(Kategorie:="Sono", Tage:=-1, Text:="Leber normal"), (Kategorie:="Sono", Tage:=0, Text:="Milz normal"), (Kategorie:="Sono", Tage:=1, Text:="Kontrolle"), (Kategorie:="Rö Thorax", Tage:=2, Text:="")}
-            Dim Befund As BefundTextEintrag = Pat.Befunde(Pat.Befunde.Count - 1)
-            Befund.Kategorie = B.Kategorie
-            Befund.Datum = Date.Today.AddDays(B.Tage)
-            Befund.Text = B.Text
-            Pat.Befunde.ValidateForNewItem()
+        ' Two patients with the same findings; making the second saves the first.
+        Dim Patienten As New List(Of Patient)
+        For I As Integer = 1 To 2
+            Dim Pat As Patient = NeuerPatient()
+            Patienten.Add(Pat)
+            For Each B In {(Kategorie:="Sono", Tage:=-1, Text:="Leber normal"), (Kategorie:="Sono", Tage:=0, Text:="Milz normal"), (Kategorie:="Sono", Tage:=1, Text:="Kontrolle"), (Kategorie:="Rö Thorax", Tage:=2, Text:="")}
+                Dim Befund As BefundTextEintrag = Pat.Befunde(Pat.Befunde.Count - 1)
+                Befund.Kategorie = B.Kategorie
+                Befund.Datum = Date.Today.AddDays(B.Tage)
+                Befund.Text = B.Text
+                Pat.Befunde.ValidateForNewItem()
+            Next
         Next
-        ' Choosing another patient saves this one, choosing it again reads it back.
-        Waehlen(DataProvider.PatientProvider(0))
-        Waehlen(Pat.Label)
+        ' Choosing the first patient saves the second and reads the first back.
+        Waehlen(Patienten(0).Label)
 
         Dim Editor As PatientEditor = m_Main.PatientEditor1
         Assert.Equal({"Gestern: Sono", "Heute: Sono", "Morgen: Sono"}, Editor.GesternHeuteMorgenBefundControl1.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text & ": " & String.Join(", ", N.Nodes.Cast(Of TreeNode).Select(Function(K) K.Text))))
         Assert.Equal({"Rö Thorax " & Format(Date.Today.AddDays(2), "dd.MM")}, Editor.AusstehendBefundControl1.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text))
+        ' The second patient's trees read the same, but lead to his own findings.
+        Waehlen(Patienten(1).Label)
+        For Each Knoten As PatientBefundTreeNode In {Editor.GesternHeuteMorgenBefundControl1.Nodes(0).Nodes(0), Editor.AusstehendBefundControl1.Nodes(0)}
+            Assert.Same(Patienten(1).Label, Knoten.PatBef.Patient.Label)
+        Next
     End Sub
 
 #Region "Helpers"

@@ -93,17 +93,77 @@ Public Class PatientSelectionTests
 
     <Fact>
     Public Sub EditedNameTakesItsPlaceInTheList()
-        ' A new surname moves the patient in the sorted list.
+        ' A new surname moves the patient in the sorted list; his 40th birthday is tomorrow.
         Zeige(m_Liste.ToolStripButtonABisZ)
         m_Liste.PatientSelector1.ItemSource.SelectedItem = m_Liste.PatientSelector1.ItemSource.Items.OfType(Of SortedPatientSelectorItem).Single(Function(I) I.Label Is m_Labels(0))
         Beantworte(AddressOf m_Liste.CommandPanel1.ButtonEdit.PerformClick,
                    Sub(Dialog As frm_Stammdaten_Bearbeiten)
                        Dialog.Stammdaten_Editor1.NachnameTextBox.Text = "Zorn"
+                       Dialog.Stammdaten_Editor1.ValidatedDateTextBoxGeburtsdatum.Text = Format(Date.Today.AddYears(-40).AddDays(1), "dd.MM.yyyy")
                        Dialog.OkAbortPanel1.ButtonOK.PerformClick()
                    End Sub)
 
-        Assert.Equal({"Berg (0)", "Zorn (0)"}, Zeige(Nothing))
+        Assert.Equal({"Berg (0)", "Zorn 39J. (0)"}, Zeige(Nothing))
     End Sub
+
+    <Fact>
+    Public Sub RoomNamedInCapitalsListsItsPatient()
+        ' Room A joins the round, and Adler is in it; the window then rebuilds the room view.
+        Dim Zimmer As New Zimmer("A", 1)
+        DataProvider.Visiten.AktuelleVisite.ZugeordneteZimmer.Add(Zimmer)
+        m_Labels(0).Zimmernummer = "A"
+        Try
+            m_Liste.Reset()
+            Assert.Equal({"2 Berg (0)", "A Adler (0)"}, Zeige(Nothing))
+        Finally
+            DataProvider.Visiten.AktuelleVisite.ZugeordneteZimmer.Remove(Zimmer)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChosenLastPatientLiesWhollyInViewOfAListJustTooShort()
+        Zeige(m_Liste.ToolStripButtonABisZ)
+        Dim Quelle As PatientSelectorSource = m_Liste.PatientSelector1.ItemSource
+        Quelle.SelectedItem = Quelle.Items.Last(Function(I) I.CanSelect)
+        Hoehe(Quelle.FullHeight)
+
+        Dim Letzter As PatientSelectorItem = m_Liste.PatientSelector1.ItemSource.SelectedItem
+        Assert.Equal(Letzter.Top + Letzter.Height, Balken.Value + m_Liste.PatientSelector1.Height - 2)
+    End Sub
+
+    <Fact>
+    Public Sub ListThatFitsAfterAMoveShowsFromTheTop()
+        ' Frei is the only patient without a room; scrolled down to him, the list is a little too
+        ' short. Moved up into room 2, he leaves no "Ohne Bett" room, and the list fits.
+        DataProvider.PatientProvider.RemoveAll(Function(L) L.Zimmernummer = "" AndAlso Not m_Labels.Contains(L))
+        DataProvider.PatientProvider.CreateNewEmptyPatient()
+        Dim Frei As PatientLabel = DataProvider.PatientProvider.ActiveEditPatient.Label
+        m_Labels.Add(Frei)
+        Zeige(m_Liste.ToolStripButtonStation)
+        Dim Quelle As PatientSelectorSource = m_Liste.PatientSelector1.ItemSource
+        Quelle.SelectedItem = Quelle.Items.OfType(Of StationsPatientItem).Single(Function(I) I.Label Is Frei)
+        Hoehe(Quelle.FullHeight - 5)
+        Assert.True(Balken.Value > 0)
+
+        m_Liste.CommandPanel1.ButtonMoveUp.PerformClick()
+        Assert.Equal("2", Frei.Zimmernummer)
+        Assert.False(Balken.Visible)
+        Assert.Equal(0, Balken.Value)
+    End Sub
+
+    ''' <summary>
+    ''' Gives the list the height H, as a smaller window would.
+    ''' </summary>
+    Private Sub Hoehe(ByVal H As Integer)
+        m_Liste.PatientSelector1.Dock = DockStyle.None
+        m_Liste.PatientSelector1.Height = H
+    End Sub
+
+    Private ReadOnly Property Balken() As VScrollBar
+        Get
+            Return GetType(PatientSelector).GetProperty("m_VBar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m_Liste.PatientSelector1)
+        End Get
+    End Property
 
     ''' <summary>
     ''' Clicks the view's button, if any, and returns what the list shows of this class's

@@ -50,4 +50,41 @@ Public Class StartTests
         Assert.Equal("Neuer Tipp", Tipps(0).Text)
     End Sub
 
+    <Fact>
+    Public Sub BaseDataWithoutSalutationsStartsWithTheDefaultsAndSavesThem()
+        Dim Pfad As String = DataProvider.DataPath & "\BaseData.xml"
+        DataProvider.SaveAll()
+        Dim Original As String = File.ReadAllText(Pfad)
+        Try
+            Dim Doc As New Xml.XmlDocument
+            Doc.Load(Pfad)
+            Dim Anreden As Xml.XmlNode = Doc.SelectSingleNode("Elemente/Content/Anreden")
+            Anreden.ParentNode.RemoveChild(Anreden)
+            Doc.Save(Pfad)
+            Starten()
+
+            ' An abbreviated Privatdozent is not taken for a Dozent.
+            Dim Arzt As New ArztXMLPart
+            Arzt.Titel = "Priv.-Doz. Dr."
+            Arzt.Nachname = "Zahn"
+            Assert.Equal("Sehr geehrter Herr Privatdozent Zahn,", Arzt.Briefanrede)
+            DataProvider.SaveAll()
+            Dim Geladen As New AnredeListe(DataProvider.GetXML(Pfad).SelectSingleNode("Anreden"))
+            Assert.Contains(Geladen, Function(A) A.Titel = "Privatdozent")
+        Finally
+            File.WriteAllText(Pfad, Original)
+            Starten()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads DataProvider's data anew, from empty fields, as a start of the program does.
+    ''' </summary>
+    Private Shared Sub Starten()
+        For Each Feld As Reflection.FieldInfo In GetType(DataProvider).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+            Feld.SetValue(Nothing, Nothing)
+        Next
+        GetType(DataProvider).TypeInitializer.Invoke(Nothing, Nothing)
+    End Sub
+
 End Class
