@@ -234,9 +234,14 @@ Public Class BefundEditorItem
     End Sub
 
     ''' <summary>
-    ''' Datum is updated on each change, while the parent is only notified on Validating.
+    ''' Datum is updated on each change by the user, while the parent is only notified on
+    ''' Validating. Showing the stored date in Read_Source leaves it as it is.
     ''' </summary>
     Private Sub TextBoxDatum_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxDatum.TextChanged
+        If Me.m_Initializing = True Then
+            Return
+        End If
+
         Dim Buffer As New ParsedDate(TextBoxDatum.Text)
         m_Source.Datum = Buffer.Datum
 

@@ -115,6 +115,7 @@ Public Class BefundStichwortListe
             ReCreateCommonLists()
             RaiseEvent Changed()
         End If
+        Ed.Dispose()
     End Sub
 
     ''' <summary>

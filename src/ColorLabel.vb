@@ -2,8 +2,8 @@ Public Class ColorLabel
     Inherits System.Windows.Forms.Label
 
     ''' <summary>
-    ''' Cached image of background and text. Anything that changes the look sets it to Nothing so
-    ''' the next paint rebuilds it.
+    ''' Cached image of background and text. Anything that changes the look disposes it and sets
+    ''' it to Nothing so the next paint rebuilds it.
     ''' </summary>
     Private m_BMP As Bitmap = Nothing
     Private m_TextColor As Color = Color.White
@@ -13,6 +13,7 @@ Public Class ColorLabel
         End Get
         Set(ByVal Value As Color)
             m_TextColor = Value
+            If m_BMP IsNot Nothing Then m_BMP.Dispose()
             m_BMP = Nothing
             Me.Invalidate()
         End Set
@@ -42,8 +43,9 @@ Public Class ColorLabel
 
                 ' The gradient runs from ForeColor to BackColor at 115 degrees. ForeColor is a
                 ' gradient colour here; the text uses TextColor.
-                Dim gradBrush As New Drawing2D.LinearGradientBrush(r1, Me.ForeColor, Me.BackColor, 115.0F)
-                gr.FillRectangle(gradBrush, r1)
+                Using gradBrush As New Drawing2D.LinearGradientBrush(r1, Me.ForeColor, Me.BackColor, 115.0F)
+                    gr.FillRectangle(gradBrush, r1)
+                End Using
 
 
                 Using sb As New SolidBrush(m_TextColor)
@@ -54,8 +56,9 @@ Public Class ColorLabel
 
                 ' The disabled look uses fixed colours and ignores ForeColor, BackColor and
                 ' TextColor.
-                Dim gradBrush As New Drawing2D.LinearGradientBrush(r1, Color.White, Color.LightGray, 115.0F)
-                gr.FillRectangle(gradBrush, r1)
+                Using gradBrush As New Drawing2D.LinearGradientBrush(r1, Color.White, Color.LightGray, 115.0F)
+                    gr.FillRectangle(gradBrush, r1)
+                End Using
 
 
                 Using sb As New SolidBrush(Color.DarkGray)
@@ -71,6 +74,7 @@ Public Class ColorLabel
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
         MyBase.OnResize(e)
         ' The bitmap matches the control's size, so a resize must rebuild it.
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Me.Invalidate()
     End Sub
@@ -86,22 +90,26 @@ Public Class ColorLabel
 
 
     Private Sub ColorLabel_BackColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.BackColorChanged
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Me.Invalidate()
     End Sub
 
     Private Sub ColorLabel_ForeColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ForeColorChanged
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Me.Invalidate()
     End Sub
 
     Private Sub DescriptionLabel_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.TextChanged
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Me.Invalidate()
     End Sub
 
     Protected Overrides Sub OnEnabledChanged(ByVal e As System.EventArgs)
         MyBase.OnEnabledChanged(e)
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Me.Invalidate()
     End Sub

@@ -424,8 +424,11 @@ Public Class DataProvider
         Reader.WhitespaceHandling = WhitespaceHandling.None
 
         Dim Erg As New XmlDocument
-        Erg.Load(Reader)
-        Reader.Close()
+        Try
+            Erg.Load(Reader)
+        Finally
+            Reader.Close()
+        End Try
 
         Dim Root As XmlNode = Erg.DocumentElement
 

@@ -75,6 +75,7 @@ Public Class DiagnoseStichwortListe
             ReCreateCommonLists()
             RaiseEvent Changed()
         End If
+        Ed.Dispose()
     End Sub
 
     ''' <summary>

@@ -12,6 +12,7 @@ Public Class HighlightPainter
         Set(ByVal Value As Color)
             m_Color = Value
             ' Painting always uses m_Brush, so it is rebuilt whenever the colour changes.
+            m_Brush.Dispose()
             m_Brush = New SolidBrush(m_Color)
 
             Me.Invalidate()

@@ -1,14 +1,15 @@
 Public Class StammdatenControl
     Private WithEvents m_Source As Patient
     ''' <summary>
-    ''' Cached rendering of the whole control. Setting it to Nothing forces a full redraw on the
-    ''' next paint.
+    ''' Cached rendering of the whole control. Disposing it and setting it to Nothing forces a full
+    ''' redraw on the next paint.
     ''' </summary>
     Private m_BMP As Bitmap
 
     Public WriteOnly Property Source() As Patient
         Set(ByVal Value As Patient)
             m_Source = Value
+            If m_BMP IsNot Nothing Then m_BMP.Dispose()
             m_BMP = Nothing
             Invalidate()
         End Set
@@ -105,6 +106,7 @@ Public Class StammdatenControl
                 ' Drawn last so the border lies on top of the content.
                 ControlPaint.DrawVisualStyleBorder(G, New Rectangle(0, 0, Width - 1, Height - 1))
             End With
+            G.Dispose()
         End If
         e.Graphics.DrawImage(m_BMP, 0, 0)
     End Sub
@@ -113,11 +115,13 @@ Public Class StammdatenControl
     ''' The bitmap was sized for the old bounds, so it must be rebuilt.
     ''' </summary>
     Private Sub StammdatenControl_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Invalidate()
     End Sub
 
     Private Sub m_Source_Changed() Handles m_Source.Changed
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Invalidate()
     End Sub

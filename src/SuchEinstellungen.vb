@@ -83,13 +83,14 @@ Public Class SuchEinstellungen
         ' The dialog edits a copy; only OK writes it back, so Cancel leaves these settings
         ' untouched.
         Dim Neu As New SuchEinstellungen(Me)
-        Dim Dlg As New frm_SpezialSuche(Neu)
-        If Dlg.ShowDialog = DialogResult.OK Then
-            ReadValues(Neu)
-            Return True
-        Else
-            Return False
-        End If
+        Using Dlg As New frm_SpezialSuche(Neu)
+            If Dlg.ShowDialog = DialogResult.OK Then
+                ReadValues(Neu)
+                Return True
+            Else
+                Return False
+            End If
+        End Using
     End Function
 
 End Class

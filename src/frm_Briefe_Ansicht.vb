@@ -67,13 +67,15 @@ Public Class frm_Briefe_Ansicht
         Dim lbi As BriefListBoxItem = ListBoxBriefe.SelectedItem
 
         Try
-            ' If deleting the original throws, the entry stays listed and in m_Pat.Briefe.
+            ' If deleting the original throws, the entry stays listed and in m_Pat.Briefe, and the
+            ' user is told why.
             System.IO.File.Delete(lbi.OriginalPfad)
 
             ListBoxBriefe.Items.Remove(lbi)
             ' Removed from the patient by display name.
             m_Pat.Briefe.Remove(lbi.DisplayName)
         Catch ex As Exception
+            MessageBox.Show("Brief konnte nicht gelöscht werden." & vbNewLine & ex.Message, "Visite", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -85,6 +87,7 @@ Public Class frm_Briefe_Ansicht
             ' Opens the original, not the copy, with its associated program.
             p = System.Diagnostics.Process.Start(lbi.OriginalPfad)
         Catch ex As Exception
+            MessageBox.Show("Brief konnte nicht geöffnet werden." & vbNewLine & ex.Message, "Visite", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 

@@ -72,6 +72,7 @@ Public Class frm_Main
             DataProvider.Visiten = neu
             PatientSelectionControl1.Reset()
         End If
+        f.Dispose()
     End Sub
 
     Private Sub BefundVorschlägeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BefundVorschlägeToolStripMenuItem.Click
@@ -202,12 +203,13 @@ Public Class frm_Main
                     Return
                 Case DialogResult.Yes
                     For Each susSourceFile In neueBriefe
-                        ' Each file is copied in its own Try, so a failed copy is skipped silently
-                        ' and the rest still get copied.
+                        ' Each file is copied in its own Try, so a failed copy is reported and
+                        ' the rest still get copied.
                         Try
                             Dim susDestFile As String = Path.GetFileName(susSourceFile)
                             File.Copy(susSourceFile, Fol.SelectedPath & "\" & susDestFile, True)
                         Catch ex As Exception
+                            MessageBox.Show("Brief konnte nicht kopiert werden." & vbNewLine & ex.Message, "Visite", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         End Try
                     Next
                 Case DialogResult.No

@@ -111,6 +111,7 @@ Public Class frm_Stammdaten_Bearbeiten
             Next
 
         End If
+        frmAerzteAuswaehlen.Dispose()
     End Sub
 
     Private Sub ListViewAerzte_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListViewAerzte.Resize
