@@ -251,7 +251,8 @@ Public Class DataProvider
             Next
 
 
-            ' A section missing from the file gets what a missing file gives, so SaveAll can write it.
+            ' A section missing from the file gets what a missing file gives, so SaveAll can
+            ' write it.
             If m_Anreden Is Nothing Then m_Anreden = New AnredeListe
             If m_Titel Is Nothing Then m_Titel = New TitelListe
             If m_Visiten Is Nothing Then m_Visiten = New VisitenSammlung

@@ -2,7 +2,8 @@ Public Class PatientSelector
 
     ''' <summary>
     ''' Cache of the drawn list. It is disposed and set to Nothing wherever content, size or scroll
-    ''' position changes. The hover overlay is drawn over it on each paint, so a hover change alone keeps it.
+    ''' position changes. The hover overlay is drawn over it on each paint, so a hover change alone
+    ''' keeps it.
     ''' </summary>
     Private m_BMP As Bitmap
 
