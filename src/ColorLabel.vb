@@ -113,4 +113,11 @@ Public Class ColorLabel
         m_BMP = Nothing
         Me.Invalidate()
     End Sub
+
+    Protected Overrides Sub OnFontChanged(ByVal e As System.EventArgs)
+        MyBase.OnFontChanged(e)
+        If m_BMP IsNot Nothing Then m_BMP.Dispose()
+        m_BMP = Nothing
+        Me.Invalidate()
+    End Sub
 End Class

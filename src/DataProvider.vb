@@ -449,6 +449,7 @@ Public Class DataProvider
         If Dialog.ShowDialog() = DialogResult.OK Then
             m_Unterschriften = Dialog.Unterschriften
         End If
+        Dialog.Dispose()
 
 
     End Sub

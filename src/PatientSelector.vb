@@ -174,10 +174,10 @@ Public Class PatientSelector
     End Sub
 
     Private Sub PatientSelector_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
-        If m_ItemSource Is Nothing Then Exit Sub
-
-        ReCalculate_ScrollBar()
-        EnsureVisible(m_ItemSource.SelectedItem)
+        If m_ItemSource IsNot Nothing Then
+            ReCalculate_ScrollBar()
+            EnsureVisible(m_ItemSource.SelectedItem)
+        End If
         ' The bitmap has the old control size, so it must be rebuilt.
         If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing

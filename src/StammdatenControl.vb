@@ -102,6 +102,7 @@ Public Class StammdatenControl
                         Area.Offset(0.0F, 14.0F)
                         G.DrawString(Lbl.KurzText, Fnt, BrushDescription, Area, Format)
                     Next
+                    Format.Dispose()
                 End If
                 ' Drawn last so the border lies on top of the content.
                 ControlPaint.DrawVisualStyleBorder(G, New Rectangle(0, 0, Width - 1, Height - 1))
