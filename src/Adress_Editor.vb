@@ -173,8 +173,7 @@ Public Class Adress_Editor
     Private Sub GeburtstagValidatedDateTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeburtstagValidatedDateTextBox.TextChanged
         If m_Initializing Then Exit Sub
         ' The entered text is parsed and stored as the birth date on every change.
-        Dim d As New ParsedDate(GeburtstagValidatedDateTextBox.Text)
-        m_Adresse.Geburtsdatum = d.Datum
+        m_Adresse.Geburtsdatum = New ParsedDate(GeburtstagValidatedDateTextBox.Text).Datum
     End Sub
 
     Private Sub m_Adresse_AdressAnsicht_Geaendert() Handles m_Adresse.AdressAnsicht_Geaendert

@@ -280,12 +280,12 @@ Public MustInherit Class Adresse
         m_Kuerzel = Nd.Attributes("Kuerzel").Value
 
         ' Only the first FonFax child is read. Without one, m_FonFax stays Nothing.
-        For Each Nd1 As XmlNode In Nd.ChildNodes
-            If Nd1.Name = "FonFax" Then
-                m_FonFax = New FonFaxListe(Nd1)
+        For Each Nd_Kind As XmlNode In Nd.ChildNodes
+            If Nd_Kind.Name = "FonFax" Then
+                m_FonFax = New FonFaxListe(Nd_Kind)
                 Exit For
             End If
-        Next Nd1
+        Next Nd_Kind
         ' Built after all fields are loaded, so CreateAnreden sees the complete contact.
         m_Anredevorschlaege = DataProvider.Anreden.CreateAnreden(Me)
         Create_AdressAnsicht()
@@ -327,51 +327,51 @@ Public MustInherit Class Adresse
     ''' </summary>
     Public Sub Create_Kuerzel()
         Dim k As String = ""
-        Dim A As String = ""
+        Dim Suchname As String = ""
         If m_Nachname <> "" Then
-            A = m_Nachname
+            Suchname = m_Nachname
             If m_Vorname <> "" Then
-                A &= " " & m_Vorname
+                Suchname &= " " & m_Vorname
             End If
             If m_Firma <> "" Then
-                A &= " " & m_Firma
+                Suchname &= " " & m_Firma
             End If
         Else
             If m_Firma <> "" Then
-                A &= " " & m_Firma
+                Suchname &= " " & m_Firma
             End If
             If m_Firma1 <> "" Then
-                A &= " " & m_Firma1
+                Suchname &= " " & m_Firma1
             End If
             If m_Stellung <> "" Then
-                A &= " " & m_Stellung
+                Suchname &= " " & m_Stellung
             End If
         End If
 
-        A = A.Trim()
+        Suchname = Suchname.Trim()
 
         If m_Ort <> "" Then
-            If A <> "" Then
+            If Suchname <> "" Then
                 ' Case-sensitive whole-word check. An Ort containing a space never matches and is
                 ' always appended.
-                Dim B() As String = A.Split(" "c)
-                Dim A1 As Boolean = False
-                For Each S As String In B
-                    If S = m_Ort Then
-                        A1 = True
+                Dim Woerter() As String = Suchname.Split(" "c)
+                Dim OrtEnthalten As Boolean = False
+                For Each Wort As String In Woerter
+                    If Wort = m_Ort Then
+                        OrtEnthalten = True
                         Exit For
                     End If
-                Next S
-                If A1 = True Then
-                    k = A
+                Next Wort
+                If OrtEnthalten = True Then
+                    k = Suchname
                 Else
-                    k = A & " " & m_Ort
+                    k = Suchname & " " & m_Ort
                 End If
             Else
                 k = m_Ort
             End If
         Else
-            k = A
+            k = Suchname
         End If
         Kuerzel = k.Trim()
     End Sub
@@ -382,70 +382,70 @@ Public MustInherit Class Adresse
     ''' </summary>
     Private Sub Create_AdressAnsicht()
 
-        Dim S As String = ""
-        Dim l As New ArrayList
+        Dim Ansicht As String = ""
+        Dim Zeilen As New ArrayList
 
-        If m_Firma <> "" Then l.Add(m_Firma)
+        If m_Firma <> "" Then Zeilen.Add(m_Firma)
 
-        If m_Firma1 <> "" Then l.Add(m_Firma1)
+        If m_Firma1 <> "" Then Zeilen.Add(m_Firma1)
 
-        If m_Stellung <> "" Then l.Add(m_Stellung)
+        If m_Stellung <> "" Then Zeilen.Add(m_Stellung)
 
         If m_Geschlecht <> Geschlechter.unpersoenlich Then
-            Dim st As String
+            Dim PersonZeile As String
             If m_Geschlecht = Geschlechter.maennlich Then
-                st = "Herrn "
+                PersonZeile = "Herrn "
             Else
-                st = "Frau "
+                PersonZeile = "Frau "
             End If
 
             If m_Titel <> "" Then
-                st &= m_Titel & " "
+                PersonZeile &= m_Titel & " "
             End If
 
             If m_Vorname <> "" Then
-                st &= Vorname_auswerten() & " "
+                PersonZeile &= Vorname_auswerten() & " "
             End If
 
             If m_Nachname <> "" Then
-                st &= m_Nachname
+                PersonZeile &= m_Nachname
             End If
 
             ' True places the person after the company lines; False puts it at the very top.
             If m_Firmavoran = True Then
-                l.Add(st)
+                Zeilen.Add(PersonZeile)
             Else
-                l.Insert(0, st)
+                Zeilen.Insert(0, PersonZeile)
             End If
         End If
 
         If m_Strasse <> "" Then
-            l.Add(m_Strasse)
+            Zeilen.Add(m_Strasse)
         End If
 
-        ' Separates the street from the town line. It also means S is never empty below.
-        l.Add("")
+        ' Separates the street from the town line. It also means Ansicht is never empty below.
+        Zeilen.Add("")
 
-        Dim A As String = String.Empty
+        Dim OrtZeile As String = String.Empty
         If m_Plz <> "" Then
-            A = m_Plz & " "
+            OrtZeile = m_Plz & " "
         End If
         If m_Ort <> "" Then
-            A &= m_Ort
+            OrtZeile &= m_Ort
         End If
-        If A <> "" Then
-            l.Add(A)
+        If OrtZeile <> "" Then
+            Zeilen.Add(OrtZeile)
         End If
 
-        For i1 As Integer = 0 To l.Count - 1
-            S &= l.Item(i1) & vbCrLf
+        For i1 As Integer = 0 To Zeilen.Count - 1
+            Ansicht &= Zeilen.Item(i1) & vbCrLf
         Next i1
 
-        If S <> "" Then
-            S = S.Substring(0, S.Length - 1)
+        If Ansicht <> "" Then
+            Ansicht = Ansicht.Substring(0, Ansicht.Length - 1)
         End If
 
-        AdressAnsicht = S
+        AdressAnsicht = Ansicht
     End Sub
     Private Sub Create_AnredeVorschlaege()
         Anredevorschlaege = DataProvider.Anreden.CreateAnreden(Me)
@@ -456,32 +456,30 @@ Public MustInherit Class Adresse
     ''' gives "H.-P.", and "anna maria" gives "A.M.".
     ''' </summary>
     Private Function Vorname_auswerten() As String
-        Dim S As String = ""
-        Dim A As Integer
-        Dim S1 As String
-        Dim fg As Boolean = True
-        S1 = m_Vorname
-        If S1 <> "" Then
-            For i1 As Integer = 0 To S1.Length - 1
-                A = Asc(S1.Substring(i1, 1))
+        Dim Initialen As String = ""
+        Dim Code As Integer
+        Dim WortAnfang As Boolean = True
+        If m_Vorname <> "" Then
+            For i1 As Integer = 0 To m_Vorname.Length - 1
+                Code = Asc(m_Vorname.Substring(i1, 1))
                 ' ASCII letters plus six further character codes count as letters. Any other
                 ' character, including digits, starts a new run.
-                If A >= 65 AndAlso A <= 90 OrElse (A >= 97 AndAlso A <= 122 OrElse _
-                    A = 196 OrElse A = 228 OrElse A = 214 OrElse A = 246 OrElse _
-                    A = 220 OrElse A = 252) Then
-                    If fg = True Then
-                        S &= S1.Substring(i1, 1).ToUpper & "."
-                        fg = False
+                If Code >= 65 AndAlso Code <= 90 OrElse (Code >= 97 AndAlso Code <= 122 OrElse _
+                    Code = 196 OrElse Code = 228 OrElse Code = 214 OrElse Code = 246 OrElse _
+                    Code = 220 OrElse Code = 252) Then
+                    If WortAnfang = True Then
+                        Initialen &= m_Vorname.Substring(i1, 1).ToUpper & "."
+                        WortAnfang = False
                     End If
-                ElseIf A = Asc("-") Then
-                    S &= "-"
-                    fg = True
+                ElseIf Code = Asc("-") Then
+                    Initialen &= "-"
+                    WortAnfang = True
                 Else
-                    fg = True
+                    WortAnfang = True
                 End If
             Next i1
         End If
-        Return S
+        Return Initialen
     End Function
 
     Private Sub Anreden_Geaendert() Handles Anreden.Geaendert

@@ -45,13 +45,13 @@ Public Class AnredeListe
     ''' </summary>
     Public Function CreateAnreden(ByVal Adresse As Adresse) As AnredeVorschlagsListe
 
-        Dim AnredeListe As New AnredeVorschlagsListe
+        Dim Vorschlaege As New AnredeVorschlagsListe
         ' Impersonal addresses get three fixed group salutations, and the first is preferred.
         If Adresse.Geschlecht = Geschlechter.unpersoenlich Then
-            AnredeListe.Anreden.Add("Sehr geehrte Damen und Herren,")
-            AnredeListe.Anreden.Add("Sehr geehrte Kollegen,")
-            AnredeListe.Anreden.Add("Liebe Kollegen,")
-            AnredeListe.OptimalAnrede = AnredeListe.Anreden(0)
+            Vorschlaege.Anreden.Add("Sehr geehrte Damen und Herren,")
+            Vorschlaege.Anreden.Add("Sehr geehrte Kollegen,")
+            Vorschlaege.Anreden.Add("Liebe Kollegen,")
+            Vorschlaege.OptimalAnrede = Vorschlaege.Anreden(0)
         Else
             Dim Anrede_gefunden As Boolean = False
             ' Company, position, title and surname are joined with spaces and searched as one
@@ -88,8 +88,8 @@ Public Class AnredeListe
                 ' geehrter Herr Professor Mustermann,", placed first and marked optimal.
                 If Anrede.MitNachname Then OptimaleAnrede = OptimaleAnrede & " " & Adresse.Nachname
                 OptimaleAnrede = OptimaleAnrede & ","
-                AnredeListe.Anreden.Add(OptimaleAnrede)
-                AnredeListe.OptimalAnrede = OptimaleAnrede
+                Vorschlaege.Anreden.Add(OptimaleAnrede)
+                Vorschlaege.OptimalAnrede = OptimaleAnrede
             End If
             ' Plain Herr or Frau form, with the surname when one is known.
             Dim Anredestring As String
@@ -108,26 +108,26 @@ Public Class AnredeListe
             End If
             ' Contains avoids duplicates, e.g. a matched Arzt already yields "Sehr geehrter Herr
             ' Kollege,". The plain form is optimal only when no title matched.
-            If Not AnredeListe.Anreden.Contains(Anredestring) Then AnredeListe.Anreden.Add(Anredestring)
-            If AnredeListe.OptimalAnrede = "" Then AnredeListe.OptimalAnrede = Anredestring
+            If Not Vorschlaege.Anreden.Contains(Anredestring) Then Vorschlaege.Anreden.Add(Anredestring)
+            If Vorschlaege.OptimalAnrede = "" Then Vorschlaege.OptimalAnrede = Anredestring
 
             If Adresse.Geschlecht = Geschlechter.maennlich Then
                 Anredestring = "Sehr geehrter Herr Kollege,"
             Else
                 Anredestring = "Sehr geehrte Frau Kollegin,"
             End If
-            If Not AnredeListe.Anreden.Contains(Anredestring) Then AnredeListe.Anreden.Add(Anredestring)
+            If Not Vorschlaege.Anreden.Contains(Anredestring) Then Vorschlaege.Anreden.Add(Anredestring)
 
             ' The first-name form comes last and only when a first name exists.
             If Not Adresse.Vorname = "" Then
                 If Adresse.Geschlecht = Geschlechter.maennlich Then
-                    AnredeListe.Anreden.Add("Lieber " & Adresse.Vorname & ",")
+                    Vorschlaege.Anreden.Add("Lieber " & Adresse.Vorname & ",")
                 Else
-                    AnredeListe.Anreden.Add("Liebe " & Adresse.Vorname & ",")
+                    Vorschlaege.Anreden.Add("Liebe " & Adresse.Vorname & ",")
                 End If
             End If
         End If
-        Return AnredeListe
+        Return Vorschlaege
 
     End Function
 

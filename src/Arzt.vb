@@ -26,9 +26,9 @@ Public Class Arzt
 #End Region
 
 #Region " New "
-    Public Sub New(ByVal Label As ArztLabel, ByVal Arzt As ArztXMLPart)
+    Public Sub New(ByVal Label As ArztLabel, ByVal XMLPart As ArztXMLPart)
         Me.m_Label = Label
-        Me.m_XMLPart = Arzt
+        Me.m_XMLPart = XMLPart
         ' The record's values overwrite whatever the label held. If they differ, the label setters
         ' mark the provider as changed.
         Me.m_Label.Geschlecht = Me.m_XMLPart.Geschlecht
@@ -81,7 +81,7 @@ Public Class Arzt
         End Set
     End Property
 
-#Region " ArztXMPart Events "
+#Region " ArztXMLPart Events "
 
     Private Sub m_XMLPart_AdressAnsicht_Geaendert() Handles m_XMLPart.AdressAnsicht_Geaendert
         RaiseEvent AdressAnsicht_Geaendert()

@@ -85,8 +85,7 @@ Public Class ArztProvider
     Private Function CreateArztXMLPart(ByVal Pfad As String) As ArztXMLPart
         ' If there is no file yet, an empty record is returned, as for a new doctor.
         If System.IO.File.Exists(Pfad) Then
-            Dim XML As Xml.XmlNode = DataProvider.GetXML(Pfad)
-            Return New ArztXMLPart(XML)
+            Return New ArztXMLPart(DataProvider.GetXML(Pfad))
         Else
             Return New ArztXMLPart
         End If

@@ -36,7 +36,7 @@ Public Class AusstehendBefundControl
         Dim pflichtuntersuchungen As List(Of BefundStichwort) = New List(Of BefundStichwort)
         Dim pflichtuntersuchungenwort As List(Of String) = New List(Of String)
 
-        Dim ostypstichworte As List(Of BefundTextEintrag) = New List(Of BefundTextEintrag)
+        Dim offeneBefunde As List(Of BefundTextEintrag) = New List(Of BefundTextEintrag)
 
         Dim temptext As String
 
@@ -71,7 +71,7 @@ Public Class AusstehendBefundControl
                     If be.Kategorie <> "" AndAlso be.Text.Trim = "" Then
                         ' Keywords already listed as missing mandatory examinations are skipped so
                         ' each appears only once.
-                        If Not pflichtuntersuchungenwort.Contains(be.Kategorie.ToLower) Then ostypstichworte.Add(be)
+                        If Not pflichtuntersuchungenwort.Contains(be.Kategorie.ToLower) Then offeneBefunde.Add(be)
                     End If
                 End If
             Next
@@ -82,7 +82,7 @@ Public Class AusstehendBefundControl
                 tree_add.Add(tn)
             Next
 
-            For Each bf As BefundTextEintrag In ostypstichworte
+            For Each bf As BefundTextEintrag In offeneBefunde
                 tree_add.Add(New PatientBefundTreeNode(New PatientBefund(m_Pat, bf), True))
             Next
 
@@ -105,7 +105,7 @@ Public Class AusstehendBefundControl
 
     End Sub
 
-    Private Sub m_source_Changed(ByVal PropertyName As String) Handles m_Befunde.Changed
+    Private Sub m_Befunde_Changed(ByVal PropertyName As String) Handles m_Befunde.Changed
         ReadSource()
     End Sub
 

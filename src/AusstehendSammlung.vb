@@ -52,10 +52,10 @@ Public Class AusstehendSammlung
         m_AusstehendePflichtBefunde.Clear()
         m_LeerBefunde.Clear()
         Dim PflichtBSt As String
-        Dim FoundAt As Boolean
-        Dim nunf As String
+        Dim Gefunden As Boolean
+        Dim DatumText As String
         Dim LookFor As String
-        Dim tempd As Date
+        Dim BaseDate As Date
 
         Dim PflichtBSts As Generic.List(Of String) = New Generic.List(Of String)
         Dim PflichtBStsLower As Generic.List(Of String) = New Generic.List(Of String)
@@ -69,7 +69,7 @@ Public Class AusstehendSammlung
         For Each PflichtBSt In PflichtBSts
 
             LookFor = PflichtBSt.ToLower.Trim
-            FoundAt = False
+            Gefunden = False
             ' A mandatory examination counts as done if any finding has the same category,
             ' ignoring case and surrounding blanks, and non-blank text. For example, keyword
             ' "Sono" matches category " sono " when its text is filled.
@@ -78,18 +78,18 @@ Public Class AusstehendSammlung
                 bfs.Kategorie.Trim.ToLower = LookFor AndAlso _
                 Not bfs.Text.Trim = "" _
                 Then
-                    FoundAt = True
+                    Gefunden = True
                     Exit For
                 End If
             Next
-            If Not FoundAt Then
+            If Not Gefunden Then
                 m_AusstehendePflichtBefunde.Add(PflichtBSt)
             End If
         Next
 
         ' Dates before this count as unset, such as the default Date value, and are listed without
         ' a date.
-        tempd = New Date(1860, 1, 1)
+        BaseDate = New Date(1860, 1, 1)
         For Each bfs As BefundTextEintrag In m_Befunde
             ' Findings with text are left out, and so are empty ones of a mandatory category. An
             ' empty mandatory one shows in the outstanding list unless another finding of that
@@ -99,16 +99,16 @@ Public Class AusstehendSammlung
             ElseIf PflichtBStsLower.Contains(bfs.Kategorie.Trim.ToLower) Then
                 ' obligatorischer Befund auch hier keine Aktion
             Else
-                If bfs.Datum < tempd Then
-                    nunf = ""
+                If bfs.Datum < BaseDate Then
+                    DatumText = ""
                 Else
                     ' 5 March gives " 5.3.", so the entry reads " 5.3. Labor".
-                    nunf = " " + Format(bfs.Datum, "d.M.")
+                    DatumText = " " + Format(bfs.Datum, "d.M.")
                 End If
-                If nunf = "" Then
+                If DatumText = "" Then
                     m_LeerBefunde.Add(bfs.Kategorie.Trim)
                 Else
-                    m_LeerBefunde.Add(nunf + " " + bfs.Kategorie.Trim)
+                    m_LeerBefunde.Add(DatumText + " " + bfs.Kategorie.Trim)
                 End If
             End If
         Next

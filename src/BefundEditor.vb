@@ -23,11 +23,11 @@ Public Class BefundEditor
     End Sub
     Private Sub m_EKGButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_EKGButton.Click
         ' Source must be a BefundTextEintragsListe. If it is Nothing, the call below fails.
-        Dim d As BefundTextEintragsListe = Source
-        d.CreateEKGBefund()
+        Dim Befunde As BefundTextEintragsListe = Source
+        Befunde.CreateEKGBefund()
     End Sub
     Private Sub m_LaborButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_LaborButton.Click
-        Dim d As BefundTextEintragsListe = Source
-        d.CreateLaborBefund()
+        Dim Befunde As BefundTextEintragsListe = Source
+        Befunde.CreateLaborBefund()
     End Sub
 End Class

@@ -78,16 +78,16 @@ Public Class BefundEditorItem
         ' The 20000 height limit lets the text wrap to any practical height. Example: a measured
         ' 51.4 plus 3 rounds to 54, giving control 54, details 55 and button 57. Anything below 38
         ' stays at 38.
-        Dim TextSize As Single = Grafik.MeasureString(Me.TextBoxDetails.Text, TextBoxDetails.Font, New SizeF(wid, 20000), MessFormat).Height
+        Dim TextHoehe As Single = Grafik.MeasureString(Me.TextBoxDetails.Text, TextBoxDetails.Font, New SizeF(wid, 20000), MessFormat).Height
         Grafik.Dispose()
         MessFormat.Dispose()
-        TextSize = Math.Round(TextSize + 3)
+        TextHoehe = Math.Round(TextHoehe + 3)
 
-        Dim VerwendeteGroesse As Integer = Math.Max(38, CInt(TextSize))
+        Dim VerwendeteGroesse As Integer = Math.Max(38, CInt(TextHoehe))
 
         Me.Height = VerwendeteGroesse
-        TextBoxDetails.Height = CInt(VerwendeteGroesse + 1)
-        Me.Button1.Height = CInt(VerwendeteGroesse + 3)
+        TextBoxDetails.Height = VerwendeteGroesse + 1
+        Me.Button1.Height = VerwendeteGroesse + 3
     End Sub
 
     Private WithEvents m_BefundStichworte As BefundStichwortListe

@@ -123,9 +123,9 @@ Public Class BefundStichwortListe
     ''' caller has open.
     ''' </summary>
     Public Sub Write_XML(ByVal Writer As XmlTextWriter)
-        For Each Nsp As BefundStichwort In Me
+        For Each Bst As BefundStichwort In Me
             Writer.WriteStartElement("BefundStichwort")
-            Nsp.WriteXML(Writer)
+            Bst.WriteXML(Writer)
             Writer.WriteEndElement()
         Next
     End Sub

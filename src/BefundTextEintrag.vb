@@ -152,15 +152,15 @@ Public Class BefundTextEintrag
     End Function
 
     Public Function CreateLabel(ByVal ShowDate As Boolean) As String
-        Dim Add As String = ""
+        Dim DatumText As String = ""
 
         ' Same 1860 cutoff as the editor. Example: "Labor" dated 5 March gives "Labor 05.03".
         Dim BaseDate As New Date(1860, 1, 1)
         If ShowDate AndAlso m_Datum > BaseDate Then
-            Add = " " & Format(m_Datum, "dd.MM")
+            DatumText = " " & Format(m_Datum, "dd.MM")
         End If
 
-        Return m_Kategorie + Add
+        Return m_Kategorie + DatumText
     End Function
 
     Public Overrides Sub ValidateForNewItem()

@@ -14,13 +14,8 @@ Public Class BlueBorderPanel
         MyBase.OnPaint(e)
 
 
-        Dim bounds As Rectangle = Nothing
-
         ' Width - 1 and Height - 1 keep the right and bottom edges visible.
-        bounds = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
-
-
-        System.Windows.Forms.ControlPaint.DrawVisualStyleBorder(e.Graphics, bounds)
+        System.Windows.Forms.ControlPaint.DrawVisualStyleBorder(e.Graphics, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
     End Sub
 
 End Class

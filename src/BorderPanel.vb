@@ -19,12 +19,8 @@ Public Class BorderPanel
 
         MyBase.OnPaint(e)
      
-        Dim bounds As Rectangle = Nothing
-     
-        bounds = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
-     
 
-        System.Windows.Forms.ControlPaint.DrawVisualStyleBorder(e.Graphics, bounds)
+        System.Windows.Forms.ControlPaint.DrawVisualStyleBorder(e.Graphics, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
     End Sub
 
 End Class

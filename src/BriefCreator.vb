@@ -11,12 +11,12 @@ Public Class BriefCreator
 
         ' Finding dates on or before this date count as "no date" and are left out of the findings
         ' text.
-        Dim KeineAufnahmedatum As DateTime = New DateTime(1860, 1, 1)
+        Dim BaseDate As DateTime = New DateTime(1860, 1, 1)
         Dim msg As List(Of String) = New List(Of String)
 
         Dim DiasDa As Boolean = False
-        For Each txt As TextEintrag In Pat.Diagnosen
-            If Not txt.IsEmpty Then
+        For Each Diagnose As TextEintrag In Pat.Diagnosen
+            If Not Diagnose.IsEmpty Then
                 DiasDa = True
                 Exit For
             End If
@@ -51,8 +51,7 @@ Public Class BriefCreator
             ' earlier entries do not remain.
             Pat.Medikamente.Clear()
             For Each vrdn As MedikamentVerordnung In frm.Medi
-                Dim tempVrdn As MedikamentVerordnung = New MedikamentVerordnung(Pat.Medikamente, vrdn)
-                Pat.Medikamente.Add(tempVrdn)
+                Pat.Medikamente.Add(New MedikamentVerordnung(Pat.Medikamente, vrdn))
             Next
             frm.Dispose()
 
@@ -71,21 +70,21 @@ Public Class BriefCreator
             Next
 
 
-            Dim bm2 As Word.Bookmark
-            For Each bm2 In WDoc.Bookmarks
+            Dim bm As Word.Bookmark
+            For Each bm In WDoc.Bookmarks
 
-                Dim rng As Word.Range = bm2.Range
+                Dim rng As Word.Range = bm.Range
 
-                If bm2.Name = "Anschrift" Then
+                If bm.Name = "Anschrift" Then
                     If tmpAerzte.Count > 0 Then rng.Text = tmpAerzte(0).AdressAnsicht
-                ElseIf bm2.Name = "Datum" Then
+                ElseIf bm.Name = "Datum" Then
                     WriteText(rng, False, Date.Today.ToShortDateString)
 
-                ElseIf bm2.Name = "Betreff" Then
+                ElseIf bm.Name = "Betreff" Then
                     If IstKurzBrief Then
                         WriteText(rng, True, "Kurzbrief")
                     End If
-                ElseIf bm2.Name = "Nachrichtlich" Then
+                ElseIf bm.Name = "Nachrichtlich" Then
                     If tmpAerzte.Count > 1 Then
                         WriteText(rng, False, "Nachrichtlich:" & vbCrLf)
                         For i As Integer = 1 To tmpAerzte.Count - 1
@@ -98,7 +97,7 @@ Public Class BriefCreator
                         Next
 
                     End If
-                ElseIf bm2.Name = "Brieftext" Then
+                ElseIf bm.Name = "Brieftext" Then
 
 
                     Dim anrede As String
@@ -135,8 +134,8 @@ Public Class BriefCreator
                     ' A zero-length bookmark before and after the diagnoses marks the block that
                     ' gets bullets once the template is filled.
                     InsertBookmark(rng, "DiagnosenStart")
-                    For Each bef As TextEintrag In Pat.Diagnosen
-                        If Not bef.IsEmpty Then WriteText(rng, False, bef.Text & vbCrLf)
+                    For Each Diagnose As TextEintrag In Pat.Diagnosen
+                        If Not Diagnose.IsEmpty Then WriteText(rng, False, Diagnose.Text & vbCrLf)
                     Next
                     InsertBookmark(rng, "DiagnosenEnde")
                     WriteText(rng, False, vbCrLf)
@@ -161,7 +160,7 @@ Public Class BriefCreator
                             Else
                                 tx = tx & " " & found.Wort
                             End If
-                            If bef.Datum > KeineAufnahmedatum Then tx = tx & " am " & bef.Datum.ToShortDateString
+                            If bef.Datum > BaseDate Then tx = tx & " am " & bef.Datum.ToShortDateString
                             ' Trim drops the leading space left by building the text from an empty
                             ' string.
                             tx = tx.Trim
@@ -174,8 +173,8 @@ Public Class BriefCreator
 
                     WriteText(rng, False, vbCrLf)
                     WriteText(rng, True, "Verlauf" & vbCrLf)
-                    For Each bef As TextEintrag In Pat.FreiTexte
-                        If Not bef.IsEmpty Then WriteText(rng, False, bef.Text & vbCrLf)
+                    For Each FreiText As TextEintrag In Pat.FreiTexte
+                        If Not FreiText.IsEmpty Then WriteText(rng, False, FreiText.Text & vbCrLf)
                     Next
                     WriteText(rng, False, vbCrLf & vbCrLf)
 
@@ -242,29 +241,27 @@ Public Class BriefCreator
 
             ' Bookmarks.Item is addressed by 1-based position, so the position of each marker
             ' bookmark is counted here.
-            Dim repStart As Integer = 1
-            For Each bm2 In WDoc.Bookmarks
-                If bm2.Name = "DiagnosenStart" Then Exit For
-                repStart = repStart + 1
+            Dim StartIndex As Integer = 1
+            For Each bm In WDoc.Bookmarks
+                If bm.Name = "DiagnosenStart" Then Exit For
+                StartIndex = StartIndex + 1
             Next
-            Dim repEnd As Integer = 1
-            For Each bm2 In WDoc.Bookmarks
-                If bm2.Name = "DiagnosenEnde" Then Exit For
-                repEnd = repEnd + 1
+            Dim EndIndex As Integer = 1
+            For Each bm In WDoc.Bookmarks
+                If bm.Name = "DiagnosenEnde" Then Exit For
+                EndIndex = EndIndex + 1
             Next
 
 
             ' The range runs from the start marker to the start of the end marker, covering
             ' exactly the diagnosis lines.
-            Dim rBereich As Word.Range = WDoc.Range(WDoc.Bookmarks.Item(repStart).Range.Start, WDoc.Bookmarks.Item(repEnd).Range.Start)
-            Dim rng2 As Word.Range = rBereich
-            rng2.ListFormat.ApplyBulletDefault()
+            Dim rBereich As Word.Range = WDoc.Range(WDoc.Bookmarks.Item(StartIndex).Range.Start, WDoc.Bookmarks.Item(EndIndex).Range.Start)
+            rBereich.ListFormat.ApplyBulletDefault()
 
 
             Dim name As String = Pat.Nachname & " " & Pat.Vorname
             ' Characters not allowed in file names are replaced by spaces.
-            Dim invalidnames As Char() = IO.Path.GetInvalidFileNameChars
-            For Each c As Char In invalidnames
+            For Each c As Char In IO.Path.GetInvalidFileNameChars
                 name = name.Replace(c, " ")
             Next
 

@@ -36,15 +36,15 @@ Public Class BriefListBoxItem
 
         If Not IO.File.Exists(m_OriginalPfad) Then Return
 
-        Dim Path As String = IO.Path.GetFileNameWithoutExtension(m_OriginalPfad)
+        Dim NameOhneEndung As String = IO.Path.GetFileNameWithoutExtension(m_OriginalPfad)
         Dim TempPath As String = DataProvider.TempBriefePath + "\"
 
-        Dim FileName As String = Path + ".doc"
+        Dim FileName As String = NameOhneEndung + ".doc"
 
         Dim Counter As Integer = 0
         Do While IO.File.Exists(TempPath + FileName)
             Counter += 1
-            FileName = Path + Counter.ToString + ".doc"
+            FileName = NameOhneEndung + Counter.ToString + ".doc"
         Loop
 
         Try

@@ -34,7 +34,7 @@ Public Class ColorLabel
 
     Protected Overrides Sub OnPaint(ByVal pe As System.Windows.Forms.PaintEventArgs)
 
-        Dim r1 As New Rectangle(0, 0, Me.Width, Me.Height)
+        Dim Bereich As New Rectangle(0, 0, Me.Width, Me.Height)
 
         If m_BMP Is Nothing Then
             m_BMP = New Bitmap(Me.Width, Me.Height)
@@ -43,8 +43,8 @@ Public Class ColorLabel
 
                 ' The gradient runs from ForeColor to BackColor at 115 degrees. ForeColor is a
                 ' gradient colour here; the text uses TextColor.
-                Using gradBrush As New Drawing2D.LinearGradientBrush(r1, Me.ForeColor, Me.BackColor, 115.0F)
-                    gr.FillRectangle(gradBrush, r1)
+                Using gradBrush As New Drawing2D.LinearGradientBrush(Bereich, Me.ForeColor, Me.BackColor, 115.0F)
+                    gr.FillRectangle(gradBrush, Bereich)
                 End Using
 
 
@@ -56,8 +56,8 @@ Public Class ColorLabel
 
                 ' The disabled look uses fixed colours and ignores ForeColor, BackColor and
                 ' TextColor.
-                Using gradBrush As New Drawing2D.LinearGradientBrush(r1, Color.White, Color.LightGray, 115.0F)
-                    gr.FillRectangle(gradBrush, r1)
+                Using gradBrush As New Drawing2D.LinearGradientBrush(Bereich, Color.White, Color.LightGray, 115.0F)
+                    gr.FillRectangle(gradBrush, Bereich)
                 End Using
 
 
@@ -68,7 +68,7 @@ Public Class ColorLabel
             gr.Dispose()
         End If
 
-        pe.Graphics.DrawImage(m_BMP, r1)
+        pe.Graphics.DrawImage(m_BMP, Bereich)
     End Sub
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
@@ -101,7 +101,7 @@ Public Class ColorLabel
         Me.Invalidate()
     End Sub
 
-    Private Sub DescriptionLabel_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.TextChanged
+    Private Sub ColorLabel_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.TextChanged
         If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Me.Invalidate()

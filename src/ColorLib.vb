@@ -62,7 +62,7 @@ Public Class ColorLib
         m_LinePen = New Pen(Color.LightGray)
         m_LinePen.DashStyle = Drawing2D.DashStyle.Dash
 
-        m_ControlBorderPen = New Pen(Color.FromArgb(127, 157, 185))
+        m_ControlBorderPen = New Pen(VisualBorderColor)
     End Sub
 
     Public Shared Function MillimeterToPageUnit(ByVal Millimeter As Single) As Single
@@ -75,12 +75,10 @@ Public Class ColorLib
 
     Public Shared Function MillimeterRectToZoll(ByVal MillimeterRect As RectangleF) As RectangleF
 
-        Dim Result As New RectangleF(MillimeterToZoll(MillimeterRect.X), _
+        Return New RectangleF(MillimeterToZoll(MillimeterRect.X), _
                     MillimeterToZoll(MillimeterRect.Y), _
                     MillimeterToZoll(MillimeterRect.Width), _
                     MillimeterToZoll(MillimeterRect.Height))
-
-        Return Result
 
     End Function
 

@@ -21,10 +21,10 @@ Public Class ColorStringLineGroup
     ''' </summary>
     Public Overrides Sub CreateLines(ByVal g As System.Drawing.Graphics, ByVal BaseFont As System.Drawing.Font, ByVal Width As Single, ByVal MaxSize As System.Drawing.SizeF)
         m_Lines = New List(Of WordLine)
-        For Each clr As ColorString In m_Strings
+        For Each CS As ColorString In m_Strings
             Dim NextLine As WordLine = New WordLine()
             m_Lines.Add(NextLine)
-            NextLine.AddWord(New ColorStringWord(clr.Text, clr))
+            NextLine.AddWord(New ColorStringWord(CS.Text, CS))
 
         Next
 

@@ -30,9 +30,8 @@ Public Class ColorStringPainter
         If m_source Is Nothing = False Then
 
             m_Group = New ColorStringGroup(Font)
-            Dim List As List(Of ColorString) = m_source.GetColorStrings
 
-            For Each CS As ColorString In List
+            For Each CS As ColorString In m_source.GetColorStrings
                 m_Group.Add(CS)
 
             Next
@@ -118,13 +117,13 @@ Public Class ColorStringPainter
         pe.Graphics.DrawImage(m_BMP, New Rectangle(0, 0, Me.Width, Me.Height))
     End Sub
 
-    Private Sub FreiTextPainter_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
+    Private Sub ColorStringPainter_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
         If m_BMP IsNot Nothing Then m_BMP.Dispose()
         m_BMP = Nothing
         Invalidate()
     End Sub
 
-    Private Sub FreiTextPainter_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub ColorStringPainter_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         GetGroupHeight()
 
         If m_BMP IsNot Nothing Then m_BMP.Dispose()
