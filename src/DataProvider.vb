@@ -126,7 +126,7 @@ Public Class DataProvider
 
     Shared Sub New()
 
-        Dim InitOK As Boolean = False
+        Dim VorlageUebernommen As Boolean = False
         Dim DataRoot As String = Application.StartupPath + "\Daten"
 
         If Not Directory.Exists(DataRoot) Then
@@ -134,7 +134,7 @@ Public Class DataProvider
             Directory.CreateDirectory(DataRoot)
             VorlageDaten_Uebernehmen()
 
-            InitOK = True
+            VorlageUebernommen = True
 
         End If
 
@@ -263,20 +263,20 @@ Public Class DataProvider
             If m_Unterschriften Is Nothing Then _
                 m_Unterschriften = New UnterschriftsListe
 
-            If InitOK Then
+            If VorlageUebernommen Then
 
                 ' Convert Data
 
-                Dim ChangeWeeks As Integer = CInt(DateDiff(DateInterval.Day, New DateTime(2007, 3, 23), DateTime.Today))
+                Dim ChangeDays As Integer = CInt(DateDiff(DateInterval.Day, New DateTime(2007, 3, 23), DateTime.Today))
 
                 For Each Pat As PatientLabel In m_PatientProvider
                     m_PatientProvider.SetActive(Pat)
-                    m_PatientProvider.ActiveEditPatient.Geburtsdatum = m_PatientProvider.ActiveEditPatient.Geburtsdatum.AddDays(ChangeWeeks)
-                    m_PatientProvider.ActiveEditPatient.Aufnahmedatum = m_PatientProvider.ActiveEditPatient.Aufnahmedatum.AddDays(ChangeWeeks)
+                    m_PatientProvider.ActiveEditPatient.Geburtsdatum = m_PatientProvider.ActiveEditPatient.Geburtsdatum.AddDays(ChangeDays)
+                    m_PatientProvider.ActiveEditPatient.Aufnahmedatum = m_PatientProvider.ActiveEditPatient.Aufnahmedatum.AddDays(ChangeDays)
 
                     For Each Befund As BefundTextEintrag In m_PatientProvider.ActiveEditPatient.Befunde
                         If Not Befund.IsEmpty() Then
-                            Befund.Datum = Befund.Datum.AddDays(ChangeWeeks)
+                            Befund.Datum = Befund.Datum.AddDays(ChangeDays)
                         End If
                     Next
 

@@ -53,8 +53,8 @@ Public Class DiagnoseStichwortListe
     ''' </summary>
     Private Sub ReCreateCommonLists()
         m_AutoCompleteCollection = New AutoCompleteStringCollection
-        For Each Bst As DiagnoseStichwort In Me
-            m_AutoCompleteCollection.Add(Bst.Wort)
+        For Each Stichwort As DiagnoseStichwort In Me
+            m_AutoCompleteCollection.Add(Stichwort.Wort)
         Next
     End Sub
 #End Region
@@ -66,10 +66,9 @@ Public Class DiagnoseStichwortListe
             ' Rebuilt from the editor's text entries, not from its objects. Empty entries are
             ' dropped, so blank lines never become keywords.
             Me.Clear()
-            Dim tels As EinfachTextEintragsListe = Ed.Source
-            For Each tel As EinfachTextEintrag In tels
-                If Not tel.IsEmpty Then
-                    Me.Add(New DiagnoseStichwort(tel.Text))
+            For Each Eintrag As EinfachTextEintrag In Ed.Source
+                If Not Eintrag.IsEmpty Then
+                    Me.Add(New DiagnoseStichwort(Eintrag.Text))
                 End If
             Next
             ReCreateCommonLists()
@@ -82,9 +81,9 @@ Public Class DiagnoseStichwortListe
     ''' Writes one element per entry, in list order, inside the element the caller has open.
     ''' </summary>
     Public Sub Write_XML(ByVal Writer As XmlTextWriter)
-        For Each Nsp As DiagnoseStichwort In Me
+        For Each Stichwort As DiagnoseStichwort In Me
             Writer.WriteStartElement("DiagnoseStichwort")
-            Nsp.WriteXML(Writer)
+            Stichwort.WriteXML(Writer)
             Writer.WriteEndElement()
         Next
     End Sub

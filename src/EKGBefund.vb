@@ -94,50 +94,50 @@ Public Class EKGBefund
     ''' arrhythmia at 110 it gives "Tachyarrhythmie bei Vorhofflimmmern, mittlere Frequenz 110/min."
     ''' </summary>
     Private Sub CreateNewText()
-        Dim tmp As String = ""
+        Dim NeuerText As String = ""
         If m_AbsoluteArrhythmie Then
             If m_Frequenz > 100 Then
-                tmp = "Tachyarrhythmie bei Vorhofflimmmern, mittlere Frequenz " & m_Frequenz.ToString & "/min."
+                NeuerText = "Tachyarrhythmie bei Vorhofflimmmern, mittlere Frequenz " & m_Frequenz.ToString & "/min."
             ElseIf m_Frequenz < 60 Then
-                tmp = "Bradyarrhythmie bei Vorhofflimmmern, mittlere Frequenz " & m_Frequenz.ToString & "/min."
+                NeuerText = "Bradyarrhythmie bei Vorhofflimmmern, mittlere Frequenz " & m_Frequenz.ToString & "/min."
             Else
-                tmp = "Absolute Arrythmie bei Vorhofflimmmern, mittlere Frequenz " & m_Frequenz.ToString & "/min."
+                NeuerText = "Absolute Arrythmie bei Vorhofflimmmern, mittlere Frequenz " & m_Frequenz.ToString & "/min."
             End If
         Else
             Select Case m_LageTyp
                 Case EKGLageTypen.Indifferenztyp
-                    tmp = "Indifferenztyp"
+                    NeuerText = "Indifferenztyp"
                 Case EKGLageTypen.Linkstyp
-                    tmp = "Linkstyp"
+                    NeuerText = "Linkstyp"
                 Case EKGLageTypen.Rechtstyp
-                    tmp = "Rechtstyp"
+                    NeuerText = "Rechtstyp"
                 Case EKGLageTypen.Sagittaltyp
-                    tmp = "Sagittaltyp"
+                    NeuerText = "Sagittaltyp"
                 Case EKGLageTypen.Steiltyp
-                    tmp = "Steiltyp"
+                    NeuerText = "Steiltyp"
                 Case EKGLageTypen.UeLinkstyp
-                    tmp = "Überdrehter Linkstyp"
+                    NeuerText = "Überdrehter Linkstyp"
                 Case EKGLageTypen.UeRechtstyp
-                    tmp = "Überdrehter Rechtstyp"
+                    NeuerText = "Überdrehter Rechtstyp"
             End Select
             ' A rate of 0 leaves out the heart-rate clause and reports plain sinus rhythm.
             If m_Frequenz <> 0 Then
                 If m_Frequenz > 100 Then
-                    tmp &= ", Sinustachykardie, "
+                    NeuerText &= ", Sinustachykardie, "
                 ElseIf m_Frequenz < 60 Then
-                    tmp &= ", Sinusbradykardie, "
+                    NeuerText &= ", Sinusbradykardie, "
                 Else
-                    tmp &= ", Sinusrhythmus, "
+                    NeuerText &= ", Sinusrhythmus, "
                 End If
-                tmp &= "Herzfrequenz " & m_Frequenz.ToString & "/min., "
+                NeuerText &= "Herzfrequenz " & m_Frequenz.ToString & "/min., "
             Else
-                tmp &= ", Sinusrhythmus, "
+                NeuerText &= ", Sinusrhythmus, "
             End If
-            tmp &= "normale Erregungsausbreitung und -rückbildung."
+            NeuerText &= "normale Erregungsausbreitung und -rückbildung."
         End If
         ' Validation and TextChanged run only when the generated text actually differs.
-        If Text <> tmp Then
-            Text = tmp
+        If Text <> NeuerText Then
+            Text = NeuerText
             ValidateText()
             RaiseEvent TextChanged()
         End If

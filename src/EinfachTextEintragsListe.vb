@@ -55,9 +55,7 @@ Partial Public Class EinfachTextEintragsListe
         For Each Item As EinfachTextEintrag In Me
             If Not Item.IsEmpty Then
                 ' Chr(183) is the bullet, e.g. "Fieber" gives "· Fieber".
-                Dim Str As String = Chr(183) & " " & Item.Text
-
-                CSList.Add(New ColorString(Str))
+                CSList.Add(New ColorString(Chr(183) & " " & Item.Text))
             End If
         Next
 

@@ -99,8 +99,7 @@ Public Class EintragsEditor
     Public Sub SetSelectedControl(ByVal Value As ChangeListItem)
         For Each IECI As IEditorControlItem In Me.BorderPanel1.PanelContents.Controls
             If IECI.Source Is Value then
-                Dim Ctl As Control = DirectCast(IECI, Control)
-                SetSelected(Ctl)
+                SetSelected(DirectCast(IECI, Control))
                 Exit For
             End If
         Next 
@@ -154,17 +153,17 @@ Public Class EintragsEditor
         SetSelected(DirectCast(SelectedControl, Control))
     End Sub
 
-    Private Sub Item_ShouldBeDeleted(ByVal SelectedControl As IEditorControlItem)
-        If m_Source.CanDelete(SelectedControl.Source) Then
+    Private Sub Item_ShouldBeDeleted(ByVal Item As IEditorControlItem)
+        If m_Source.CanDelete(Item.Source) Then
             ' The selection is cleared first so m_SelectedControl never refers to a removed
             ' control.
             SetSelected(Nothing)
 
-            RemoveHandler SelectedControl.WasSelected, AddressOf Item_WasSelected
-            RemoveHandler SelectedControl.ShouldBeDeleted, AddressOf Item_ShouldBeDeleted
+            RemoveHandler Item.WasSelected, AddressOf Item_WasSelected
+            RemoveHandler Item.ShouldBeDeleted, AddressOf Item_ShouldBeDeleted
 
-            m_Source.RemoveItem(SelectedControl.Source)
-            Me.BorderPanel1.PanelContents.Controls.Remove(SelectedControl)
+            m_Source.RemoveItem(Item.Source)
+            Me.BorderPanel1.PanelContents.Controls.Remove(Item)
         End If
     End Sub
 

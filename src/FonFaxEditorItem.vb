@@ -71,7 +71,6 @@ Public Class FonFaxEditorItem
 
     Private Sub FonFaxEditorItem_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Correcting the position of the textbox. 
-        Dim TBWidth As Integer = Me.Width - 22
         ' At the designed width of 444, (444 - 22) \ 2 + 1 = 212. The text box then starts at 22 +
         ' 212 - 1 = 233 and is 444 - 233 + 2 = 213 wide, so the two boxes overlap by one pixel.
         ' FonFaxHeader uses the same split so its labels line up.

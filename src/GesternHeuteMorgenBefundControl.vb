@@ -40,10 +40,10 @@ Public Class GesternHeuteMorgenBefundControl
         If Not m_Pat Is Nothing Then
             ' Keys and categories are trimmed and lowercased so a category matches regardless of
             ' case and surrounding blanks.
-            Dim inds As New List(Of String)
+            Dim GHMKategorien As New List(Of String)
             For Each ust As BefundStichwort In m_UStichworte
                 If ust.GHMAnzeige Then
-                    inds.Add(ust.KurzWort.Trim.ToLower)
+                    GHMKategorien.Add(ust.KurzWort.Trim.ToLower)
                 End If
             Next
 
@@ -58,7 +58,7 @@ Public Class GesternHeuteMorgenBefundControl
             Next
             Dim Node As New TreeNode("Gestern")
             For Each r As PatientBefund In PATBefund
-                If inds.Contains(r.Befund.Kategorie.Trim.ToLower) Then
+                If GHMKategorien.Contains(r.Befund.Kategorie.Trim.ToLower) Then
                     Node.Nodes.Add(New PatientBefundTreeNode(r, False))
                 End If
             Next
@@ -73,7 +73,7 @@ Public Class GesternHeuteMorgenBefundControl
             Next
             Node = New TreeNode("Heute")
             For Each r As PatientBefund In PATBefund
-                If inds.Contains(r.Befund.Kategorie.Trim.ToLower) Then
+                If GHMKategorien.Contains(r.Befund.Kategorie.Trim.ToLower) Then
                     Node.Nodes.Add(New PatientBefundTreeNode(r, False))
                 End If
             Next
@@ -89,7 +89,7 @@ Public Class GesternHeuteMorgenBefundControl
             Next
             Node = New TreeNode("Morgen")
             For Each r As PatientBefund In PATBefund
-                If inds.Contains(r.Befund.Kategorie.Trim.ToLower) Then
+                If GHMKategorien.Contains(r.Befund.Kategorie.Trim.ToLower) Then
                     Node.Nodes.Add(New PatientBefundTreeNode(r, False))
                 End If
             Next

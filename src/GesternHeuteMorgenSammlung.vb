@@ -61,18 +61,18 @@ Public Class GesternHeuteMorgenSammlung
         m_Heute.Clear()
         m_Gestern.Clear()
         m_Morgen.Clear()
-        ' Despite the name, these hold the keywords flagged GHMAnzeige, not the mandatory ones.
+        ' These hold the keywords flagged GHMAnzeige.
         ' Blank short names are skipped, so a blank category never matches.
-        Dim PflichtBSts As Generic.List(Of String) = New Generic.List(Of String)
-        Dim PflichtBStsLower As Generic.List(Of String) = New Generic.List(Of String)
+        Dim GHMBSts As Generic.List(Of String) = New Generic.List(Of String)
+        Dim GHMBStsLower As Generic.List(Of String) = New Generic.List(Of String)
         Dim dte As Date
         For Each Bst As BefundStichwort In m_UStichworte
             If _
             Bst.GHMAnzeige AndAlso _
             Not Bst.KurzWort.Trim = "" _
             Then
-                PflichtBSts.Add(Bst.KurzWort.Trim)
-                PflichtBStsLower.Add(Bst.KurzWort.Trim.ToLower)
+                GHMBSts.Add(Bst.KurzWort.Trim)
+                GHMBStsLower.Add(Bst.KurzWort.Trim.ToLower)
             End If
         Next
 
@@ -83,7 +83,7 @@ Public Class GesternHeuteMorgenSammlung
                 ' Statistik aktueller Befunde
                 If _
                 Not bfs.Kategorie = "" AndAlso _
-                PflichtBStsLower.Contains(bfs.Kategorie.ToLower.Trim) _
+                GHMBStsLower.Contains(bfs.Kategorie.ToLower.Trim) _
                 Then
                     dte = bfs.Datum
                     ' Only the calendar day counts and time of day is ignored. Dates outside the

@@ -45,9 +45,8 @@ Public Class FonFaxListe
 
     Public Sub Write_XML(ByVal Writer As System.Xml.XmlTextWriter)
         For Each FF As FonFax In Me
-            Dim tmpFF As Boolean = FF.IsEmpty
             ' Empty entries, including the trailing blank row, are not written.
-            If Not tmpFF Then
+            If Not FF.IsEmpty Then
                 Writer.WriteStartElement("Eintrag")
                 FF.Write_XML(Writer)
                 Writer.WriteEndElement() ' Eintrag 

@@ -12,11 +12,11 @@ Public Class ParsedDate
         If t.IndexOf(".") > -1 Then
             'mit Punkt getrennt
             Try
-                Dim v() As String = t.Split(".")
+                Dim Teile() As String = t.Split(".")
 
-                tag = v(0)
-                monat = v(1)
-                Jahr = GetJahr(v(2))
+                tag = Teile(0)
+                monat = Teile(1)
+                Jahr = GetJahr(Teile(2))
 
                 ' Out-of-range parts leave the raw input in TextWert for the final CDate check.
                 If tag > 0 AndAlso tag < 32 AndAlso monat > 0 AndAlso monat < 13 AndAlso Jahr > -1 Then
@@ -54,9 +54,9 @@ Public Class ParsedDate
 
         ElseIf t.StartsWith("+") Then
             Try
-                Dim v As Integer = t.Substring(1)
+                Dim Tage As Integer = t.Substring(1)
                 Dim d As Date = Date.Today
-                d = d.AddDays(v)
+                d = d.AddDays(Tage)
                 m_TextWert = d.ToShortDateString
 
             Catch ex As Exception
@@ -65,9 +65,9 @@ Public Class ParsedDate
 
         ElseIf t.StartsWith("-") Then
             Try
-                Dim v As Integer = t.Substring(1)
+                Dim Tage As Integer = t.Substring(1)
                 Dim d As Date = Date.Today
-                d = d.AddDays(v * -1)
+                d = d.AddDays(Tage * -1)
                 m_TextWert = d.ToShortDateString
 
             Catch ex As Exception
@@ -119,17 +119,17 @@ Public Class ParsedDate
     ''' </summary>
     Private Function GetJahr(ByVal JahrTeil As String) As Integer
         Try
-            Dim t As Integer = JahrTeil.Trim
-            If t > 1850 AndAlso t < 2100 Then Return t
+            Dim Jahr As Integer = JahrTeil.Trim
+            If Jahr > 1850 AndAlso Jahr < 2100 Then Return Jahr
 
-            If t < 100 Then
+            If Jahr < 100 Then
                 ' The century base is taken from the year ten years ahead. For example, if that
                 ' year is 2034, the base is 2000, "30" becomes 2030 and "50" becomes 1950.
-                Dim d As Integer = (Date.Today.Year + 10).ToString.Substring(0, 2) * 100
-                Dim heute As Integer = Date.Today.Year + 10 - d
+                Dim Jahrhundert As Integer = (Date.Today.Year + 10).ToString.Substring(0, 2) * 100
+                Dim Grenzjahr As Integer = Date.Today.Year + 10 - Jahrhundert
 
-                If t > heute Then Return t + d - 100
-                Return t + d
+                If Jahr > Grenzjahr Then Return Jahr + Jahrhundert - 100
+                Return Jahr + Jahrhundert
             End If
         Catch ex As Exception
         End Try

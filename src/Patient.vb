@@ -83,10 +83,10 @@ Public Class Patient
         End Get
     End Property
 
-    Public Sub New(ByVal Label As PatientLabel, ByVal Patient As PatientXMLPart)
+    Public Sub New(ByVal Label As PatientLabel, ByVal XMLPart As PatientXMLPart)
         MyBase.New()
         m_Label = Label
-        m_XMLPart = Patient
+        m_XMLPart = XMLPart
         ' The label carries its own copy of the sex for the thumbnail. It must match the XML part
         ' from the start.
         m_Label.Geschlecht = m_XMLPart.Geschlecht
@@ -102,25 +102,25 @@ Public Class Patient
         Else
             ' Dates not after 1 Jan 1860 count as unset. This includes the Date default 1 Jan
             ' 0001.
-            Dim Sel_Date As New Date(1860, 1, 1)
-            Dim S As String = m_XMLPart.Nachname
-            If m_XMLPart.Vorname <> "" Then S = S & ", " & m_XMLPart.Vorname
+            Dim BaseDate As New Date(1860, 1, 1)
+            Dim KurzText As String = m_XMLPart.Nachname
+            If m_XMLPart.Vorname <> "" Then KurzText = KurzText & ", " & m_XMLPart.Vorname
             Dim Alter As Integer
-            If m_XMLPart.Geburtsdatum > Sel_Date Then
+            If m_XMLPart.Geburtsdatum > BaseDate Then
                 ' Full years: someone born in June 1980 shows 40J. in May 2021 and 41J. from
                 ' the birthday on.
                 Alter = DateDiff(DateInterval.Year, m_XMLPart.Geburtsdatum, Date.Now)
                 If m_XMLPart.Geburtsdatum.AddYears(Alter) > Date.Now Then Alter -= 1
-                S = S & " " & Alter.ToString & "J."
+                KurzText = KurzText & " " & Alter.ToString & "J."
             End If
             ' The discharge date lives on the label, not in the XML part. An unset discharge date
             ' means the patient is still on the ward.
-            If m_XMLPart.Aufnahmedatum > Sel_Date AndAlso m_Label.Entlassungsdatum < Sel_Date Then
+            If m_XMLPart.Aufnahmedatum > BaseDate AndAlso m_Label.Entlassungsdatum < BaseDate Then
                 ' Admitted three days ago gives " (3)".
-                Dim I As Integer = DateDiff(DateInterval.Day, m_XMLPart.Aufnahmedatum, Date.Now)
-                S = S & " (" & I & ")"
+                Dim Tage As Integer = DateDiff(DateInterval.Day, m_XMLPart.Aufnahmedatum, Date.Now)
+                KurzText = KurzText & " (" & Tage & ")"
             End If
-            m_Label.KurzText = S
+            m_Label.KurzText = KurzText
         End If
     End Sub
     ''' <summary>
