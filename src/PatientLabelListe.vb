@@ -390,9 +390,9 @@ Public Class StationsBettItem
     ''' </summary>
     Public Overrides Sub DrawSelected(ByVal g As System.Drawing.Graphics, ByVal Width As Integer, ByVal TopDistance As Integer, ByVal Ft As System.Drawing.Font)
         Dim SelectionRectangle As New RectangleF(36, Me.Top - TopDistance, Width - 5 - 33, Me.SelectionHeight)
-        Dim SelRect2 As Rectangle = New Rectangle(2, Me.Top - TopDistance, 36, Me.Height + 1)
+        Dim IconRectangle As Rectangle = New Rectangle(2, Me.Top - TopDistance, 36, Me.Height + 1)
         g.FillRectangle(SystemBrushes.Highlight, SelectionRectangle)
-        g.DrawRectangle(SystemPens.Highlight, SelRect2)
+        g.DrawRectangle(SystemPens.Highlight, IconRectangle)
         g.DrawImage(My.Resources.Bett, 4, Me.Top + 2 - TopDistance)
     End Sub
     ''' <summary>
@@ -610,10 +610,10 @@ Public Class StationsPatientItem
         g.DrawImage(Me.m_Label.ThumbNail(), 20, Me.Top + 2 - TopDistance)
         Dim SelectionRectangle As New RectangleF(36, Me.Top - TopDistance, Width - 5 - 33, Me.SelectionHeight)
         Dim TextRectangle As New RectangleF(36, Me.Top + 1 - TopDistance, Width - 5 - 34, Me.Height)
-        Dim SelRect2 As Rectangle = New Rectangle(2, Me.Top - TopDistance, 36, Me.Height + 1)
+        Dim IconRectangle As Rectangle = New Rectangle(2, Me.Top - TopDistance, 36, Me.Height + 1)
         g.FillRectangle(SystemBrushes.Highlight, SelectionRectangle)
         g.DrawString(Me.m_Label.KurzText, Ft, Brushes.White, TextRectangle)
-        g.DrawRectangle(SystemPens.Highlight, SelRect2)
+        g.DrawRectangle(SystemPens.Highlight, IconRectangle)
         If Me.m_Bett.Patienten.Item(0) Is Me Then
             g.DrawImage(My.Resources.Bett, 4, Me.Top + 2 - TopDistance)
         End If

@@ -12,8 +12,8 @@ Public Class PatientProvider
 
     Dim Pfad As String = m_BasePath & "\Patienten.xml"
     If System.IO.File.Exists(Pfad) Then
-      Dim Fahrtenbuch As XmlNode = GetXML(Pfad)
-      For Each Node As XmlNode In Fahrtenbuch.ChildNodes
+      Dim PatientenNode As XmlNode = GetXML(Pfad)
+      For Each Node As XmlNode In PatientenNode.ChildNodes
         If Node.Name = "Label" Then
           Add(New PatientLabel(Me, Node))
         End If
@@ -55,8 +55,8 @@ Public Class PatientProvider
   End Sub
   Private Function CreatePatientXMLPart(ByVal Pfad As String) As PatientXMLPart
     If System.IO.File.Exists(Pfad) Then
-      Dim Fahrtenbuch As XmlNode = GetXML(Pfad)
-      Return New PatientXMLPart(Fahrtenbuch, DataProvider.ArztProvider)
+      Dim PatientNode As XmlNode = GetXML(Pfad)
+      Return New PatientXMLPart(PatientNode, DataProvider.ArztProvider)
     Else
       Return New PatientXMLPart()
     End If
@@ -73,13 +73,12 @@ Public Class PatientProvider
     If m_ActiveEditPatient IsNot Nothing AndAlso Lbl Is m_ActiveEditPatient.Label Then
       Return m_ActiveEditPatient
     Else
-      Dim Pfad As String = m_BasePath & "\" & Lbl.ID & ".xml"
       Dim XMLPart As PatientXMLPart = CreatePatientXMLPart(m_BasePath & "\" & Lbl.ID & ".xml")
       Return New Patient(Lbl, XMLPart)
     End If
   End Function
 
-  Public Sub CreateNewPatient(Optional ByVal ZimmerNr As String = "", Optional ByVal BettID As Integer = -1)
+  Public Sub CreateNewPatient(Optional ByVal ZimmerNr As String = "", Optional ByVal BettNr As Integer = -1)
     Dim Lbl As New PatientLabel(Me, System.Guid.NewGuid.ToString)
     Dim XMLPart As PatientXMLPart = CreatePatientXMLPart(m_BasePath & "\" & Lbl.ID & ".xml")
     Dim NewP As New Patient(Lbl, XMLPart)
@@ -87,8 +86,8 @@ Public Class PatientProvider
     If ZimmerNr <> "" Then
       NewP.Label.Zimmernummer = ZimmerNr
     End If
-    If BettID <> -1 Then
-      NewP.Label.Bettnummer = BettID
+    If BettNr <> -1 Then
+      NewP.Label.Bettnummer = BettNr
     End If
 
     NewP.Aufnahmedatum = Date.Today
@@ -193,9 +192,9 @@ Public Class PatientProvider
 
   Public Function TempAktuellePatienten() As List(Of Patient)
     Dim Lst As New List(Of Patient)
-    Dim Dummy As New DateTime(1860, 1, 1)
+    Dim BaseDate As New DateTime(1860, 1, 1)
     For Each lbl As PatientLabel In Me
-      If lbl.Entlassungsdatum < Dummy Then
+      If lbl.Entlassungsdatum < BaseDate Then
         Lst.Add(GetTempPatient(lbl))
       End If
     Next
@@ -227,11 +226,11 @@ Public Class PatientProvider
       PatPkt.Write_XML(writer)
       CloseWriter(writer)
 
-      Dim Liste As New List(Of String)
+      Dim ListeIn As New List(Of String)
       Using reader As New System.IO.StreamReader(Pfad)
         Dim l As String = reader.ReadLine
         While Not l Is Nothing
-          Liste.Add(l)
+          ListeIn.Add(l)
           l = reader.ReadLine
         End While
         reader.Close()
@@ -239,16 +238,16 @@ Public Class PatientProvider
 
       '' Verschlüsseln
       Dim Encryptor As New EinfachCrypter(frmPW.TextBox1.Text)
-      Dim Liste2 As New List(Of String)
-      For Each str As String In Liste
-        Liste2.Add(Encryptor.EncryptData(str))
+      Dim ListeOut As New List(Of String)
+      For Each str As String In ListeIn
+        ListeOut.Add(Encryptor.EncryptData(str))
       Next
       '' Speichern
-      Using dataStream1 As New System.IO.StreamWriter(Dlg.FileName)
-        For Each str As String In Liste2
-          dataStream1.WriteLine(str)
+      Using dataStream As New System.IO.StreamWriter(Dlg.FileName)
+        For Each str As String In ListeOut
+          dataStream.WriteLine(str)
         Next
-        dataStream1.Close()
+        dataStream.Close()
       End Using
 
       If System.IO.File.Exists(Pfad) Then System.IO.File.Delete(Pfad)
@@ -262,10 +261,10 @@ Public Class PatientProvider
     OFD.RestoreDirectory = True
 
     If OFD.ShowDialog() = DialogResult.OK Then
-      Dim stream1 As System.IO.Stream = OFD.OpenFile
-      If Not stream1 Is Nothing Then
+      Dim stream As System.IO.Stream = OFD.OpenFile
+      If Not stream Is Nothing Then
         Dim ListeIn As New List(Of String)
-        Using reader As New System.IO.StreamReader(stream1)
+        Using reader As New System.IO.StreamReader(stream)
           Dim l As String = reader.ReadLine
           While Not l Is Nothing
             ListeIn.Add(l)
@@ -273,7 +272,7 @@ Public Class PatientProvider
           End While
           reader.Close()
         End Using
-        stream1.Close()
+        stream.Close()
 
         '' Passwort abfragen
         If ListeIn.Count > 0 Then
@@ -322,8 +321,7 @@ Public Class PatientProvider
       Paket.Label.ID = System.Guid.NewGuid.ToString
     End If
 
-    Dim Id As String = Paket.Label.ID
-    Dim writer As System.Xml.XmlTextWriter = GetWriter(m_BasePath & "\" & Id & ".xml")
+    Dim writer As System.Xml.XmlTextWriter = GetWriter(m_BasePath & "\" & Paket.Label.ID & ".xml")
     Paket.XMLPart.Write_XML(writer)
     CloseWriter(writer)
 

@@ -116,26 +116,18 @@ Public Class PatientSelectionControl
 
     Private Sub ToolStripButtonStation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonStation.Click
         SetModus(PatientAnzeigeModi.Zimmer)
-        Return
-
     End Sub
 
     Private Sub ToolStripButtonABisZ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonABisZ.Click
         SetModus(PatientAnzeigeModi.ABisZ)
-        Return
-
     End Sub
 
     Private Sub ToolStripButtonEntlassen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonEntlassen.Click
         SetModus(PatientAnzeigeModi.Entlassene)
-        Return
-
     End Sub
 
     Private Sub ToolStripButtonAlle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonAlle.Click
         SetModus(PatientAnzeigeModi.Alle)
-        Return
-
     End Sub
 
     Private Sub ToolStripButtonSpezial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonSpezial.Click
@@ -145,7 +137,6 @@ Public Class PatientSelectionControl
             m_Modus = PatientAnzeigeModi.Start
             SetModus(PatientAnzeigeModi.Spezial)
         End If
-        Return
     End Sub
 
     Public Sub Patient_Aufnehmen()
@@ -158,16 +149,16 @@ Public Class PatientSelectionControl
         If PatientSelector1.SelectedItem IsNot Nothing Then
 
 
-            Dim Patient As StationsPatientItem
+            Dim PatientItem As StationsPatientItem
             Dim Bett As StationsBettItem
             Dim Zimmer As StationsZimmerItem
 
             ' This matches exact types only, so a subclass item keeps the defaults.
             Select Case PatientSelector1.SelectedItem.GetType
                 Case GetType(StationsPatientItem)
-                    Patient = PatientSelector1.ItemSource.SelectedItem
-                    StrZimmer = Patient.Bett.Zimmer.Text
-                    NrBett = Patient.Bett.BettNr
+                    PatientItem = PatientSelector1.ItemSource.SelectedItem
+                    StrZimmer = PatientItem.Bett.Zimmer.Text
+                    NrBett = PatientItem.Bett.BettNr
                 Case GetType(StationsBettItem)
                     Bett = PatientSelector1.ItemSource.SelectedItem
                     StrZimmer = Bett.Zimmer.Text
@@ -181,26 +172,20 @@ Public Class PatientSelectionControl
         End If
 
         DataProvider.PatientProvider.CreateNewPatient(StrZimmer, NrBett)
-        Return
-
     End Sub
 
 
     Private Sub CommandPanel1_AddNew() Handles CommandPanel1.AddNew
         Patient_Aufnehmen()
-        Return
-
     End Sub
 
     Private Sub Patient_Entlassen()
         DataProvider.PatientProvider.Patient_Entlassen()
-        Return
-
     End Sub
     Private Sub m_Provider_ActivePatientAdded() Handles m_Provider.ActivePatientAdded
 
 
-        Dim rNow As Date = #01/01/1860#
+        Dim BaseDate As Date = #01/01/1860#
 
         Dim NewModus As PatientAnzeigeModi
         Dim OldModus As PatientAnzeigeModi
@@ -211,7 +196,7 @@ Public Class PatientSelectionControl
         m_Modus = PatientAnzeigeModi.Start
 
         ' A discharge date earlier than 1 Jan 1860 counts as not discharged.
-        If m_Provider.ActiveEditPatient.Entlassungsdatum < rNow Then
+        If m_Provider.ActiveEditPatient.Entlassungsdatum < BaseDate Then
             ' A patient who is not discharged cannot be shown in the discharged list, so that view
             ' falls back to the room view.
             If OldModus = PatientAnzeigeModi.Entlassene Then

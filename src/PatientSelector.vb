@@ -19,7 +19,7 @@ Public Class PatientSelector
     Private m_InternScroll As Boolean = False
 
     Private m_PaintItems As List(Of PatientSelectorItem)
-    Private m_HooveredItem As PatientSelectorItem
+    Private m_HoveredItem As PatientSelectorItem
 
     Public Property SelectedItem() As PatientSelectorItem
         Get
@@ -105,10 +105,9 @@ Public Class PatientSelector
             BMP_G.Clear(Color.White)
 
             If m_ItemSource IsNot Nothing Then
-                Dim DefaultFont As Drawing.Font = Font
-                m_PaintItems = m_ItemSource.GePaintItems(VBarValue, Height - 2)
+                m_PaintItems = m_ItemSource.GetPaintItems(VBarValue, Height - 2)
                 For Each Item In m_PaintItems
-                    Item.Draw(BMP_G, W, VBarValue, DefaultFont)
+                    Item.Draw(BMP_G, W, VBarValue, Font)
                 Next
                 ' The selected item is drawn after all other items so that its highlight lies on
                 ' top.
@@ -122,10 +121,10 @@ Public Class PatientSelector
         e.Graphics.DrawImage(m_BMP, 0, 0)
 
         ' Semi-transparent overlay, drawn on each paint outside the cached bitmap.
-        If m_HooveredItem IsNot Nothing Then
+        If m_HoveredItem IsNot Nothing Then
             Dim Col As Color = Color.FromArgb(155, Color.Orange)
             Dim B As New SolidBrush(Col)
-            Dim r As Rectangle = New Rectangle(2, m_HooveredItem.Top - m_VBar.Value, W - 4, m_HooveredItem.SelectionHeight)
+            Dim r As Rectangle = New Rectangle(2, m_HoveredItem.Top - m_VBar.Value, W - 4, m_HoveredItem.SelectionHeight)
 
             e.Graphics.FillRectangle(B, r)
             B.Dispose()
@@ -141,15 +140,15 @@ Public Class PatientSelector
         End If
     End Sub
 
-    Private Sub SetHooveredItem(ByVal Item As PatientSelectorItem)
-        If m_HooveredItem IsNot Item Then
-            m_HooveredItem = Item
+    Private Sub SetHoveredItem(ByVal Item As PatientSelectorItem)
+        If m_HoveredItem IsNot Item Then
+            m_HoveredItem = Item
             Invalidate()
         End If
     End Sub
 
     Private Sub PatientSelector_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave
-        SetHooveredItem(Nothing)
+        SetHoveredItem(Nothing)
     End Sub
 
     Private Sub PatientSelector_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
@@ -161,15 +160,15 @@ Public Class PatientSelector
             For Each Item In m_PaintItems
                 If Item.Top + Item.Height >= MouseTop AndAlso Item.Top <= MouseTop Then
                     If Item.CanSelect Then
-                        SetHooveredItem(Item)
+                        SetHoveredItem(Item)
                     Else
-                        SetHooveredItem(Nothing)
+                        SetHoveredItem(Nothing)
                     End If
                     Exit For
                 End If
             Next
         Else
-            SetHooveredItem(Nothing)
+            SetHoveredItem(Nothing)
         End If
     End Sub
 
@@ -212,18 +211,17 @@ Public Class PatientSelector
         Dim PrevIntScrollValue As Boolean = m_InternScroll
         m_InternScroll = True
 
-        Dim Top As Integer = SelItem.GetVisibilityTop()
-        Dim Height As Integer = SelItem.GetVisibilityHeight()
+        Dim ItemTop As Integer = SelItem.GetVisibilityTop()
+        Dim ItemHeight As Integer = SelItem.GetVisibilityHeight()
 
-        Dim VBarValueMax As Integer = m_VBar.Value + Me.Height - 2
-        If Top + Height > VBarValueMax Then
-            Dim NewVBarValue As Integer = Math.Min(Top + Height, m_VBar.Maximum - m_VBar.LargeChange + 1)
-            m_VBar.Value = NewVBarValue
+        Dim VisibleBottom As Integer = m_VBar.Value + Me.Height - 2
+        If ItemTop + ItemHeight > VisibleBottom Then
+            m_VBar.Value = Math.Min(ItemTop + ItemHeight, m_VBar.Maximum - m_VBar.LargeChange + 1)
         End If
 
         ' Keeps a 3-pixel margin above the item.
-        Top -= 3
-        If Top < m_VBar.Value Then m_VBar.Value = Top
+        ItemTop -= 3
+        If ItemTop < m_VBar.Value Then m_VBar.Value = ItemTop
 
         If Not PrevIntScrollValue Then m_InternScroll = False
     End Sub

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Base for the list content of a PatientSelector. Items are expected in ascending Top order,
-''' because GePaintItems searches them from both ends.
+''' because GetPaintItems searches them from both ends.
 ''' </summary>
 Public MustInherit Class PatientSelectorSource
 
@@ -53,11 +53,11 @@ Public MustInherit Class PatientSelectorSource
     End Sub
 
     ''' <summary>
-    ''' Returns the run of items overlapping the content band from Top to Top + ControllHeight. With
-    ''' items at Top 0, 20 and 40, each 20 high, Top 25 and ControllHeight 30 give indexes 1 to 2.
+    ''' Returns the run of items overlapping the content band from Top to Top + ControlHeight. With
+    ''' items at Top 0, 20 and 40, each 20 high, Top 25 and ControlHeight 30 give indexes 1 to 2.
     ''' An empty list gives GetRange(0, 0), which is empty.
     ''' </summary>
-    Public Function GePaintItems(ByVal Top As Integer, ByVal ControllHeight As Integer) As List(Of PatientSelectorItem)
+    Public Function GetPaintItems(ByVal Top As Integer, ByVal ControlHeight As Integer) As List(Of PatientSelectorItem)
         Dim StartIndex As Integer = 0
         Dim EndIndex As Integer = m_Items.Count - 1
 
@@ -69,7 +69,7 @@ Public MustInherit Class PatientSelectorSource
         Next
 
         For Index = m_Items.Count - 1 To 0 Step -1
-            If m_Items(Index).Top < Top + ControllHeight Then
+            If m_Items(Index).Top < Top + ControlHeight Then
                 EndIndex = Index
                 Exit For
             End If

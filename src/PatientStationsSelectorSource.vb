@@ -28,38 +28,38 @@ Public Class PatientStationsSelectorSource : Inherits PatientSelectorSource
             Next
         Next
 
-        Dim MinDate As New DateTime(1860, 1, 1)
-        Dim HasPatients As Boolean = False
-        For Each Patient In m_Provider
+        Dim BaseDate As New DateTime(1860, 1, 1)
+        Dim HasFoundZimmer As Boolean = False
+        For Each Lbl In m_Provider
             ' Only patients whose discharge date lies before the cutoff built above are listed.
             ' This includes an unset date, which is DateTime.MinValue.
-            If Patient.Entlassungsdatum < MinDate Then
-                HasPatients = False
+            If Lbl.Entlassungsdatum < BaseDate Then
+                HasFoundZimmer = False
                 For Each Zimmer As StationsZimmerItem In m_Zimmer
                     ' Room text and Zimmernummer are compared regardless of case.
-                    If Zimmer.Text.ToLower = Patient.Zimmernummer.ToLower Then
-                        Dim HasFoundPatient As Boolean = False
+                    If Zimmer.Text.ToLower = Lbl.Zimmernummer.ToLower Then
+                        Dim HasFoundBett As Boolean = False
                         For Each Bett In Zimmer.Betten
-                            If Bett.BettNr = Patient.Bettnummer Then
-                                Dim StationsItem As New StationsPatientItem(Patient, Bett)
+                            If Bett.BettNr = Lbl.Bettnummer Then
+                                Dim StationsItem As New StationsPatientItem(Lbl, Bett)
                                 Bett.Patienten.Add(StationsItem)
                                 m_StationsPatientItems.Add(StationsItem)
-                                HasFoundPatient = True
+                                HasFoundBett = True
                                 Exit For
                             End If
                         Next
                         ' An unknown bed number puts the patient into the room's last bed. This
                         ' requires the room to have at least one bed, otherwise Item(-1) throws.
-                        If Not HasFoundPatient Then
+                        If Not HasFoundBett Then
                             Dim Bett As StationsBettItem = Zimmer.Betten.Item(Zimmer.Betten.Count - 1)
-                            Dim StationsItem As New StationsPatientItem(Patient, Bett)
+                            Dim StationsItem As New StationsPatientItem(Lbl, Bett)
                             Bett.Patienten.Add(StationsItem)
                             m_StationsPatientItems.Add(StationsItem)
                         End If
-                        HasPatients = True
+                        HasFoundZimmer = True
                     End If
                 Next
-                If Not HasPatients Then
+                If Not HasFoundZimmer Then
                     ' Created on first use with a single bed. Every unmatched patient goes into
                     ' that bed.
                     If m_OhneBettZimmer Is Nothing Then
@@ -67,11 +67,11 @@ Public Class PatientStationsSelectorSource : Inherits PatientSelectorSource
                         m_OhneBettZimmer.Betten.Add(New StationsBettItem(m_OhneBettZimmer, 1))
                     End If
                     Dim StationsBett As StationsBettItem = m_OhneBettZimmer.Betten.Item(0)
-                    Dim StationsItem As New StationsPatientItem(Patient, StationsBett)
+                    Dim StationsItem As New StationsPatientItem(Lbl, StationsBett)
                     StationsBett.Patienten.Add(StationsItem)
                     m_StationsPatientItems.Add(StationsItem)
                 End If
-                m_Labels.Add(Patient)
+                m_Labels.Add(Lbl)
             End If
         Next
         ' Added only after the loop, so it ends up after all real rooms.
@@ -128,8 +128,8 @@ Public Class PatientStationsSelectorSource : Inherits PatientSelectorSource
                     ' An empty bed is shown as its own bed item, keeping a row for it.
                     Zimmer.Items.Add(Bett)
                 Else
-                    For Each Patient In Bett.Patienten
-                        Zimmer.Items.Add(Patient)
+                    For Each PatientItem In Bett.Patienten
+                        Zimmer.Items.Add(PatientItem)
                     Next
                 End If
             Next
@@ -165,8 +165,8 @@ Public Class PatientStationsSelectorSource : Inherits PatientSelectorSource
                         ' Mirrors ReOrder, so an empty bed yields a placeholder label.
                         ZimmerLbl.Add(New LeerBettLabel)
                     Else
-                        For Each Lbl In Bett.Patienten
-                            ZimmerLbl.Add(Lbl.Label)
+                        For Each PatientItem In Bett.Patienten
+                            ZimmerLbl.Add(PatientItem.Label)
                         Next
                     End If
                 Next

@@ -39,12 +39,12 @@ Public Class PatientXMLPart
         Dim cnt As Integer = 0
         ' Empty phone entries are skipped. Inserting at cnt keeps the source order and places the
         ' copies ahead of anything the target list already holds.
-        For Each Visite As FonFax In FonFax
-            If Not Visite.IsEmpty Then
-                Dim VisiteZiel As New FonFax(Ziel.FonFax)
-                VisiteZiel.Bezeichnung = Visite.Bezeichnung
-                VisiteZiel.Nummer = Visite.Nummer
-                Ziel.FonFax.Insert(cnt, VisiteZiel)
+        For Each OriginalFonFax As FonFax In FonFax
+            If Not OriginalFonFax.IsEmpty Then
+                Dim FonFaxZiel As New FonFax(Ziel.FonFax)
+                FonFaxZiel.Bezeichnung = OriginalFonFax.Bezeichnung
+                FonFaxZiel.Nummer = OriginalFonFax.Nummer
+                Ziel.FonFax.Insert(cnt, FonFaxZiel)
                 cnt += 1
             End If
         Next
@@ -83,12 +83,12 @@ Public Class PatientXMLPart
         ' are cleared for the same reason.
         FonFax.Clear()
         Dim cnt As Integer = 0
-        For Each Visite As FonFax In Original.FonFax
-            If Not Visite.IsEmpty Then
-                Dim VisiteZiel As New FonFax(FonFax)
-                VisiteZiel.Bezeichnung = Visite.Bezeichnung
-                VisiteZiel.Nummer = Visite.Nummer
-                FonFax.Insert(cnt, VisiteZiel)
+        For Each OriginalFonFax As FonFax In Original.FonFax
+            If Not OriginalFonFax.IsEmpty Then
+                Dim FonFaxZiel As New FonFax(FonFax)
+                FonFaxZiel.Bezeichnung = OriginalFonFax.Bezeichnung
+                FonFaxZiel.Nummer = OriginalFonFax.Nummer
+                FonFax.Insert(cnt, FonFaxZiel)
                 cnt += 1
             End If
         Next
@@ -218,15 +218,15 @@ Public Class PatientXMLPart
         Next
         ' Unlike the other lists, medication falls back to an empty list when its element is
         ' missing.
-        Dim Lade_Medikamente As Boolean = False
+        Dim MedikamenteGeladen As Boolean = False
         For Each n As Xml.XmlNode In Nd.ChildNodes
             If n.Name = "Medikamente" Then
                 m_Medikamente = New MedikamentVerordnungsListe(n)
-                Lade_Medikamente = True
+                MedikamenteGeladen = True
                 Exit For
             End If
         Next
-        If Not Lade_Medikamente Then
+        If Not MedikamenteGeladen Then
             m_Medikamente = New MedikamentVerordnungsListe()
         End If
         ' Vorrangig is optional and stays False when absent; the "True"/"False" text from

@@ -147,29 +147,25 @@ Public Class Stammdaten_Editor
         If m_Initializing Then Exit Sub
 
         ' This runs on every text change, so the patient's date follows each edit as it is typed.
-        Dim ParsedDate As New Visite.ParsedDate(ValidatedDateTextBoxGeburtsdatum.Text)
-        m_Patient.Geburtsdatum = ParsedDate.Datum
+        m_Patient.Geburtsdatum = New ParsedDate(ValidatedDateTextBoxGeburtsdatum.Text).Datum
     End Sub
 
     Private Sub ValidatedDateTextBoxAufnahme_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ValidatedDateTextBoxAufnahme.TextChanged
         If m_Initializing Then Exit Sub
 
-        Dim ParsedDate As New Visite.ParsedDate(ValidatedDateTextBoxAufnahme.Text)
-        m_Patient.Aufnahmedatum = ParsedDate.Datum
+        m_Patient.Aufnahmedatum = New ParsedDate(ValidatedDateTextBoxAufnahme.Text).Datum
     End Sub
 
     Private Sub ValidatedDateTextBoxEntlassung_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ValidatedDateTextBoxEntlassung.TextChanged
         If m_Initializing Then Exit Sub
 
-        Dim ParsedDate As New Visite.ParsedDate(ValidatedDateTextBoxEntlassung.Text)
-        m_Patient.Entlassungsdatum = ParsedDate.Datum
+        m_Patient.Entlassungsdatum = New ParsedDate(ValidatedDateTextBoxEntlassung.Text).Datum
     End Sub
 
     Private Sub ValidatedDateTextBoxVorgeseheneEntlassung_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ValidatedDateTextBoxVorgeseheneEntlassung.TextChanged
         If m_Initializing Then Exit Sub
 
-        Dim ParsedDate As New Visite.ParsedDate(ValidatedDateTextBoxVorgeseheneEntlassung.Text)
-        m_Patient.Vorgeseheneentlassung = ParsedDate.Datum
+        m_Patient.Vorgeseheneentlassung = New ParsedDate(ValidatedDateTextBoxVorgeseheneEntlassung.Text).Datum
     End Sub
 
     Private Sub m_Titel_Geaendert() Handles m_Titel.Geaendert

@@ -43,8 +43,8 @@ Public Class SuchEinstellungen
         ' Category names must not contain "|", or they split into several entries on reload. An
         ' empty attribute gives a list with one empty string.
         Dim SelectedArray() As String = Selected.Split("|"c)
-        For Each SelectdItem In SelectedArray
-            m_SelectedBefunde.Add(SelectdItem)
+        For Each Auswahl In SelectedArray
+            m_SelectedBefunde.Add(Auswahl)
         Next
     End Sub
 
@@ -64,8 +64,7 @@ Public Class SuchEinstellungen
         ' of saved settings.
         Writer.WriteAttributeString("ZeitBereich", CInt(m_ZeitBereich).ToString)
         Writer.WriteAttributeString("BefundAuswahl", CInt(m_BefundAuswahl).ToString)
-        Dim Array() As String = m_SelectedBefunde.ToArray
-        Writer.WriteAttributeString("Befunde", Join(Array, "|"))
+        Writer.WriteAttributeString("Befunde", Join(m_SelectedBefunde.ToArray, "|"))
     End Sub
 
     Public Sub ReadValues(ByVal Original As SuchEinstellungen)

@@ -48,11 +48,11 @@ Public Class TextEintragEditorItem
             Dim strFormat As Drawing.StringFormat = New Drawing.StringFormat(Drawing.StringFormat.GenericDefault)
             strFormat.FormatFlags = strFormat.FormatFlags Or Drawing.StringFormatFlags.MeasureTrailingSpaces Or Drawing.StringFormatFlags.FitBlackBox
             ' A height of 20000 just leaves the measured height unbounded.
-            Dim Height As Single = g.MeasureString(TextBoxDetails.Text, TextBoxDetails.Font, New System.Drawing.SizeF(TextWidth, 20000), strFormat).Height
+            Dim TextHoehe As Single = g.MeasureString(TextBoxDetails.Text, TextBoxDetails.Font, New System.Drawing.SizeF(TextWidth, 20000), strFormat).Height
             g.Dispose()
             strFormat.Dispose()
-            Height = CType(Math.Round(CType(Height + 3, Double)), Single)
-            Dim iHeight As Integer = Math.Max(38, CType(Height, Integer))
+            TextHoehe = CType(Math.Round(TextHoehe + 3), Single)
+            Dim iHeight As Integer = Math.Max(38, CType(TextHoehe, Integer))
             Me.Height = iHeight
             TextBoxDetails.Height = iHeight + 1
         Else

@@ -19,11 +19,11 @@ Public Class TextEintragsListe
         Me.Add(New TextEintrag(Me))
     End Sub
     Public Sub Write_XML(ByVal Writer As System.Xml.XmlTextWriter)
-        For Each Med As TextEintrag In Me
+        For Each Eintrag As TextEintrag In Me
             ' Skips blank or whitespace-only entries.
-            If Not Med.IsEmpty Then
+            If Not Eintrag.IsEmpty Then
                 Writer.WriteStartElement("Eintrag")
-                Med.Write_XML(Writer)
+                Eintrag.Write_XML(Writer)
                 Writer.WriteEndElement()
             End If
         Next
@@ -35,20 +35,20 @@ Public Class TextEintragsListe
     ''' Builds one summary line per non-empty entry, in list order.
     ''' </summary>
     Public Overrides Function GetColorStrings() As System.Collections.Generic.List(Of Visite.ColorString)
-        Dim ss As New List(Of ColorString)
+        Dim CSList As New List(Of ColorString)
         For Each T As TextEintrag In Me
             If Not T.IsEmpty Then
                 ' Chr(183) adds a bullet dot, e.g. "· check potassium".
                 Dim strText As String = Chr(183) & " " & T.Text
                 ' Important entries use the warning color, and all others the default color.
                 If T.Wichtig Then
-                    ss.Add(New ColorString(strText, ColorLib.WarningColor))
+                    CSList.Add(New ColorString(strText, ColorLib.WarningColor))
                 Else
-                    ss.Add(New ColorString(strText))
+                    CSList.Add(New ColorString(strText))
                 End If
             End If
         Next
-        Return ss
+        Return CSList
     End Function
     Public Overrides Function HeaderControl() As System.Windows.Forms.Control
         Return New TextEintragHeader

@@ -27,9 +27,9 @@ Public Class TitelListe
 
     Public Sub Write_XML(ByVal Writer As XmlTextWriter)
 
-        For Each A As Titel In Me
+        For Each Titel As Titel In Me
             Writer.WriteStartElement("Titel")
-            A.Write_XML(Writer)
+            Titel.Write_XML(Writer)
             Writer.WriteEndElement()
         Next
 

@@ -90,7 +90,6 @@ Public Class UnterschriftEditorItem
     ''' width 444 the name box is 212 wide, and the combo box sits at 233 with width 213.
     ''' </summary>
     Private Sub UnterschriftEditorItem_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        Dim boxWidth As Integer = Me.Width - 22
         Dim halfBoxWidth As Integer = (Me.Width - 22) \ 2 + 1
         TextBoxName.Width = halfBoxWidth
         ComboBoxDienstgrad.Left = TextBoxName.Left + TextBoxName.Width - 1

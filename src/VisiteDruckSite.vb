@@ -17,8 +17,8 @@ Public Class VisiteDruckSite
     Public Sub Print(ByVal g As Drawing.Graphics, ByVal Top As Single, ByVal Left As Single, ByVal Width As Single)
         Dim t As Single = Top
         Dim i As Integer = 0
-        For Each m_Area As PrintArea In m_Areas
-            m_Area.Print(g, Left, t, Width)
+        For Each Area As PrintArea In m_Areas
+            Area.Print(g, Left, t, Width)
             ' The next area starts below this one by the height given to AddArea, not by what was
             ' drawn.
             t += m_Heights(i)

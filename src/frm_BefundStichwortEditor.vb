@@ -97,6 +97,5 @@ Public Class frm_BefundStichwortEditor
         Me.ListBoxStichworte.Items.RemoveAt(Index)
         Me.ListBoxStichworte.Items.Insert(Index, CurrentStichwort)
         Me.ListBoxStichworte.SelectedIndex = Index
-        Return
     End Sub
 End Class
