@@ -101,12 +101,12 @@ Public Class VisitenSammlung
             m_AlleZimmer.Add(New Zimmer(z.ZimmerNummer, z.AnzahlBetten))
         Next
         For Each v As Visit In Sammlung.Visiten
-            Dim VisiteN As New Visit
-            VisiteN.Bezeichnung = v.Bezeichnung
+            Dim NeueVisite As New Visit
+            NeueVisite.Bezeichnung = v.Bezeichnung
             For Each z As Zimmer In v.ZugeordneteZimmer
-                VisiteN.ZugeordneteZimmer.Add(m_AlleZimmer(Sammlung.AlleZimmer.IndexOf(z)))
+                NeueVisite.ZugeordneteZimmer.Add(m_AlleZimmer(Sammlung.AlleZimmer.IndexOf(z)))
             Next
-            m_Visiten.Add(VisiteN)
+            m_Visiten.Add(NeueVisite)
         Next
         m_AktuelleVisite = m_Visiten(Sammlung.Visiten.IndexOf(Sammlung.AktuelleVisite))
     End Sub

@@ -60,10 +60,10 @@ Public Class BefundTextEintragsListe
     Public Overrides Sub SortList()
         ' Needs at least one item. The blank is taken out before sorting and put back as the last
         ' item.
-        Dim Tmp As BefundTextEintrag = Me(Count - 1)
+        Dim LeerEintrag As BefundTextEintrag = Me(Count - 1)
         RemoveAt(Count - 1)
         Sort(New BefundTextEintragComparer)
-        Add(Tmp)
+        Add(LeerEintrag)
         RaiseChanged("")
     End Sub
     Public Overrides Function CanSort() As Boolean
@@ -72,24 +72,23 @@ Public Class BefundTextEintragsListe
     Public Overrides Function GetColorStrings() As System.Collections.Generic.List(Of Visite.ColorString)
         With Me
             Dim Liste As New List(Of ColorString)
-            Dim Tmp As String
+            Dim DatumText As String
             ' Dates before 1860 count as unset and show no date. 5 March shows as " 5.3.".
             Dim begin As DateTime = New DateTime(1860, 1, 1)
             For Each BT As BefundTextEintrag In Me
                 If Not BT.IsEmpty Then
-                    Tmp = ""
                     If BT.Datum < begin Then
-                        Tmp = ""
+                        DatumText = ""
                     Else
-                        Tmp = " " & Format(BT.Datum, "d.M.")
+                        DatumText = " " & Format(BT.Datum, "d.M.")
                     End If
                     If BT.Wichtig Then
                         Liste.Add(New ColorString(Chr(183), ColorLib.WarningColor))
-                        Liste.Add(New ColorString(BT.Kategorie & Tmp, ColorLib.ZimmerColor))
+                        Liste.Add(New ColorString(BT.Kategorie & DatumText, ColorLib.ZimmerColor))
                         Liste.Add(New ColorString(BT.Text, ColorLib.WarningColor))
                     Else
                         Liste.Add(New ColorString(Chr(183)))
-                        Liste.Add(New ColorString(BT.Kategorie & Tmp, ColorLib.ZimmerColor))
+                        Liste.Add(New ColorString(BT.Kategorie & DatumText, ColorLib.ZimmerColor))
                         Liste.Add(New ColorString(BT.Text))
                     End If
                 End If

@@ -11,7 +11,7 @@ Public Class frm_Arzt_Bearbeiten
 
 
     End Sub
-    Public Sub New(ByVal XArzt As Arzt)
+    Public Sub New(ByVal Arzt As Arzt)
 
         ' Dieser Aufruf ist für den Designer erforderlich.
         InitializeComponent()
@@ -19,6 +19,6 @@ Public Class frm_Arzt_Bearbeiten
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         Me.AcceptButton = OkAbortPanel1.ButtonOK
         Me.CancelButton = OkAbortPanel1.ButtonAbbrechen
-        Me.Adress_Editor1.Adresse = XArzt
+        Me.Adress_Editor1.Adresse = Arzt
     End Sub
 End Class

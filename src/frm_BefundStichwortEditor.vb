@@ -13,10 +13,10 @@ Public Class frm_BefundStichwortEditor
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         Me.AcceptButton = OkAbortPanel1.ButtonOK
         Me.CancelButton = OkAbortPanel1.ButtonAbbrechen
-        For Each g1 As BefundStichwort In OrigStichworte
+        For Each Stichwort As BefundStichwort In OrigStichworte
             ' The list holds new objects built from each original, not the items of
             ' OrigStichworte.
-            Me.ListBoxStichworte.Items.Add(New BefundStichwort(g1))
+            Me.ListBoxStichworte.Items.Add(New BefundStichwort(Stichwort))
         Next
     End Sub
     Private Sub ListBoxStichworte_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBoxStichworte.SelectedIndexChanged
@@ -45,9 +45,7 @@ Public Class frm_BefundStichwortEditor
     End Sub
 
     Private Sub CommandPanel1_Delete() Handles CommandPanel1.Delete
-        Dim CurrentStichwort As BefundStichwort
         Dim Index As Integer
-        CurrentStichwort = Me.ListBoxStichworte.SelectedItem
         Index = Me.ListBoxStichworte.SelectedIndex
         Me.ListBoxStichworte.Items.RemoveAt(Index)
         ' Selects the previous item, or the new first item when index 0 was deleted; an emptied

@@ -81,11 +81,10 @@ Public Class frm_Briefe_Ansicht
 
     Private Sub CommandPanel1_Edit() Handles CommandPanel1.Edit
         Dim lbi As BriefListBoxItem = ListBoxBriefe.SelectedItem
-        Dim p As Process
 
         Try
             ' Opens the original, not the copy, with its associated program.
-            p = System.Diagnostics.Process.Start(lbi.OriginalPfad)
+            System.Diagnostics.Process.Start(lbi.OriginalPfad)
         Catch ex As Exception
             MessageBox.Show("Brief konnte nicht geöffnet werden." & vbNewLine & ex.Message, "Visite", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

@@ -152,10 +152,10 @@ Public Class frm_Main
 
         Dim datum As Date = Date.Today.AddDays(-7)
 
-        For Each susSourceFile As String In Directory.GetFiles(DataProvider.BriefePath)
-            Dim fi As New IO.FileInfo(susSourceFile)
+        For Each BriefDatei As String In Directory.GetFiles(DataProvider.BriefePath)
+            Dim fi As New IO.FileInfo(BriefDatei)
             If fi.CreationTime > datum OrElse fi.LastWriteTime > datum Then
-                neueBriefe.Add(susSourceFile)
+                neueBriefe.Add(BriefDatei)
             End If
         Next
 
@@ -180,10 +180,10 @@ Public Class frm_Main
             Dim vorhanden As Boolean = False
 
             ' Only checks whether any name clashes. The first clash is enough to ask the user.
-            For Each susSourceFile In neueBriefe
-                Dim susDestFile As String = Path.GetFileName(susSourceFile)
+            For Each BriefDatei In neueBriefe
+                Dim DateiName As String = Path.GetFileName(BriefDatei)
 
-                If File.Exists(Fol.SelectedPath & "\" & susDestFile) Then
+                If File.Exists(Fol.SelectedPath & "\" & DateiName) Then
                     vorhanden = True
                     Exit For
                 End If
@@ -202,12 +202,12 @@ Public Class frm_Main
                 Case DialogResult.Cancel
                     Return
                 Case DialogResult.Yes
-                    For Each susSourceFile In neueBriefe
+                    For Each BriefDatei In neueBriefe
                         ' Each file is copied in its own Try, so a failed copy is reported and
                         ' the rest still get copied.
                         Try
-                            Dim susDestFile As String = Path.GetFileName(susSourceFile)
-                            File.Copy(susSourceFile, Fol.SelectedPath & "\" & susDestFile, True)
+                            Dim DateiName As String = Path.GetFileName(BriefDatei)
+                            File.Copy(BriefDatei, Fol.SelectedPath & "\" & DateiName, True)
                         Catch ex As Exception
                             MessageBox.Show("Brief konnte nicht kopiert werden." & vbNewLine & ex.Message, "Visite", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         End Try
@@ -215,12 +215,12 @@ Public Class frm_Main
                 Case DialogResult.No
                     ' Unlike the Yes branch, copy errors here are not caught. The first failure
                     ' ends the loop and leaves the handler.
-                    For Each susSourceFile In neueBriefe
-                        Dim susDestFile As String = Path.GetFileName(susSourceFile)
+                    For Each BriefDatei In neueBriefe
+                        Dim DateiName As String = Path.GetFileName(BriefDatei)
 
-                        Dim Dest As String = DataProvider.GetFreeFilePath(Fol.SelectedPath & "\" & susDestFile)
+                        Dim Dest As String = DataProvider.GetFreeFilePath(Fol.SelectedPath & "\" & DateiName)
 
-                        File.Copy(susSourceFile, Dest, False)
+                        File.Copy(BriefDatei, Dest, False)
                     Next
             End Select
 

@@ -146,12 +146,9 @@ Public Class frm_Stammdaten_Bearbeiten
 
     Private Sub CommandPanel1_Delete() Handles CommandPanel1.Delete
         Dim Selected As ArztLabelListViewItem
-        Dim SelectedIndex As Integer
         ' Delete and Edit are only enabled while one item is selected (MultiSelect is off), so
         ' SelectedItems(0) exists.
         Selected = CType(ListViewAerzte.SelectedItems(0), ArztLabelListViewItem)
-
-        SelectedIndex = ListViewAerzte.Items.IndexOf(Selected)
 
         ' Removes the doctor from both Aerzte and the list view so they stay in step.
         m_Source.XMLPart.Aerzte.Remove(Selected.Lbl)
