@@ -54,4 +54,14 @@ Module Dialoge
         Return Gesehen
     End Function
 
+    ''' <summary>
+    ''' Deletes the patients a test made, each with its file, as the program deletes the active one.
+    ''' </summary>
+    Public Sub LoeschePatienten(ByVal Labels As IEnumerable(Of PatientLabel))
+        For Each Lbl As PatientLabel In Labels
+            DataProvider.PatientProvider.SetActive(Lbl)
+            DataProvider.PatientProvider.DeleteActivePatient()
+        Next
+    End Sub
+
 End Module

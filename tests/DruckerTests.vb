@@ -17,10 +17,7 @@ Public Class DruckerTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Lbl As PatientLabel In m_Labels
-            DataProvider.PatientProvider.SetActive(Lbl)
-            DataProvider.PatientProvider.DeleteActivePatient()
-        Next
+        LoeschePatienten(m_Labels)
         For Each T As TextEintrag In m_Eintraege
             DataProvider.Aufgaben.Remove(T)
             DataProvider.Tipps.Remove(T)

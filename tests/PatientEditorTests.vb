@@ -13,10 +13,7 @@ Public Class PatientEditorTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Lbl As PatientLabel In m_Labels
-            DataProvider.PatientProvider.SetActive(Lbl)
-            DataProvider.PatientProvider.DeleteActivePatient()
-        Next
+        LoeschePatienten(m_Labels)
         ' Closing would dispose the window, while its editor still follows the shared provider.
         m_Main.Hide()
     End Sub

@@ -36,10 +36,7 @@ Public Class PatientSelectionTests
         ' deletions save it.
         DataProvider.PatientProvider.Clear()
         DataProvider.PatientProvider.AddRange(m_Folge.Concat(m_Labels))
-        For Each Lbl As PatientLabel In m_Labels
-            DataProvider.PatientProvider.SetActive(Lbl)
-            DataProvider.PatientProvider.DeleteActivePatient()
-        Next
+        LoeschePatienten(m_Labels)
         DataProvider.SuchEinstellungen.ReadValues(m_Such)
     End Sub
 
